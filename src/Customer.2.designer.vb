@@ -1,0 +1,50 @@
+Partial Class Customer
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents CbStop As CheckBox
+    Friend WithEvents GbPrint As GroupBox
+    Friend WithEvents BtnPrint As Button
+    Friend WithEvents ListView1 As ListView
+    Friend WithEvents LblMMatch As System.Windows.Forms.Label
+    Friend WithEvents GbFormat As GroupBox
+    Friend WithEvents BtnEFContinue As Button
+    Friend WithEvents BtnEFRetry As Button
+    Friend WithEvents LblMatch2 As System.Windows.Forms.Label
+    Friend WithEvents LblMatch1 As System.Windows.Forms.Label
+    Friend WithEvents TPPayments As System.Windows.Forms.TabPage
+    Friend WithEvents GbPayment As System.Windows.Forms.GroupBox
+    Friend WithEvents TbPayment As System.Windows.Forms.TextBox
+    Friend WithEvents LblPaymentAmount As System.Windows.Forms.Label
+    Friend WithEvents GbPaymentView As System.Windows.Forms.GroupBox
+    Friend WithEvents BtnPaymentView As System.Windows.Forms.Button
+    Friend WithEvents LblUnpaidStatus As System.Windows.Forms.Label
+    Friend WithEvents GbPaymentInvoices As System.Windows.Forms.GroupBox
+    Friend WithEvents DGVPayment As System.Windows.Forms.DataGridView
+    Friend WithEvents GbPaymentAdd As System.Windows.Forms.GroupBox
+    Friend WithEvents BtnPaymentAdd As System.Windows.Forms.Button
+    Friend WithEvents LblPaymentStatus As System.Windows.Forms.Label
+    Friend WithEvents GbFilter As GroupBox
+    Friend WithEvents RbFilter2 As RadioButton
+    Friend WithEvents RbFilter1 As RadioButton
+    Friend WithEvents LblPink As Label
+    Friend WithEvents GbDatePaid As GroupBox
+    Friend WithEvents DtpDatePaid As DateTimePicker
+    Friend WithEvents TpQuotes As TabPage
+    Friend WithEvents GbConvert As GroupBox
+    Friend WithEvents BtnConvertQ As Button
+    Friend WithEvents LblCurrentQuote As Label
+    Friend WithEvents GbQuotes As GroupBox
+    Friend WithEvents DGVQuote As DataGridView
+    Friend WithEvents GbQuoteAdd As GroupBox
+    Friend WithEvents BtnQuoteAdd As Button
+    Friend WithEvents TbCopies As TextBox
+    Friend WithEvents RBCopies2 As RadioButton
+    Friend WithEvents RBCopies1 As RadioButton
+    Friend WithEvents CmbCounty As ComboBox
+    Friend WithEvents CmbCity As ComboBox
+    Friend WithEvents CmbCCounty As ComboBox
+    Friend WithEvents CmbCCity As ComboBox
+    Friend WithEvents CmbLastName As ComboBox
+    Friend WithEvents CmbFirstName As ComboBox
+    Friend WithEvents CmbCLastName As ComboBox
+End Class

@@ -1,0 +1,56 @@
+Partial Class Customer
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TbParameter1 As System.Windows.Forms.TextBox
+    Friend WithEvents GbName As System.Windows.Forms.GroupBox
+    Friend WithEvents TbCompany As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents GbRef As System.Windows.Forms.GroupBox
+    Friend WithEvents TbCentreRef As System.Windows.Forms.TextBox
+    Friend WithEvents TbAutoRef As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents GbClose As System.Windows.Forms.GroupBox
+    Friend WithEvents BtnClose As System.Windows.Forms.Button
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TPGeneral As System.Windows.Forms.TabPage
+    Friend WithEvents TPAddresses As TabPage
+    Friend WithEvents TPInvoices As TabPage
+    Friend WithEvents TPHistory As System.Windows.Forms.TabPage
+    Friend WithEvents CmbTitle As System.Windows.Forms.ComboBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents LblAddress1 As System.Windows.Forms.Label
+    Friend WithEvents lblStatus As System.Windows.Forms.Label
+    Friend WithEvents GbAddress As GroupBox
+    Friend WithEvents GbNotes As System.Windows.Forms.GroupBox
+    Friend WithEvents TbNotes As System.Windows.Forms.TextBox
+    Friend WithEvents GbConnection As System.Windows.Forms.GroupBox
+    Friend WithEvents BtnSMS As System.Windows.Forms.Button
+    Friend WithEvents TbEmail As System.Windows.Forms.TextBox
+    Friend WithEvents TbMobile As System.Windows.Forms.TextBox
+    Friend WithEvents TbPhone As System.Windows.Forms.TextBox
+    Friend WithEvents LblEmail As System.Windows.Forms.Label
+    Friend WithEvents LblMobile As System.Windows.Forms.Label
+    Friend WithEvents LblPhone As System.Windows.Forms.Label
+    Friend WithEvents TbPostcode As System.Windows.Forms.TextBox
+    Friend WithEvents TbAddress3 As System.Windows.Forms.TextBox
+    Friend WithEvents TbAddress2 As System.Windows.Forms.TextBox
+    Friend WithEvents TbAddress1 As System.Windows.Forms.TextBox
+    Friend WithEvents LblPostcode As System.Windows.Forms.Label
+    Friend WithEvents LblCounty As System.Windows.Forms.Label
+    Friend WithEvents LblCity As System.Windows.Forms.Label
+    Friend WithEvents LblAddress3 As System.Windows.Forms.Label
+    Friend WithEvents LblAddress2 As System.Windows.Forms.Label
+    Friend WithEvents gbAAction As System.Windows.Forms.GroupBox
+    Friend WithEvents BtnANew As System.Windows.Forms.Button
+    Friend WithEvents GbARecord As System.Windows.Forms.GroupBox
+    Friend WithEvents BtnALast As System.Windows.Forms.Button
+    Friend WithEvents BtnANext As System.Windows.Forms.Button
+    Friend WithEvents BtnAPrev As System.Windows.Forms.Button
+    Friend WithEvents BtnAFirst As System.Windows.Forms.Button
+    Friend WithEvents GbConnections As System.Windows.Forms.GroupBox
+    Friend WithEvents BtnCSMS As System.Windows.Forms.Button
+    Friend WithEvents TbCEmail As System.Windows.Forms.TextBox
+End Class

@@ -1,0 +1,53 @@
+Partial Class Supplier
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents CmbCCounty As System.Windows.Forms.ComboBox
+    Friend WithEvents CmbCCity As System.Windows.Forms.ComboBox
+    Friend WithEvents TbCPostcode As System.Windows.Forms.TextBox
+    Friend WithEvents TbCAddress3 As System.Windows.Forms.TextBox
+    Friend WithEvents TbCAddress2 As System.Windows.Forms.TextBox
+    Friend WithEvents TbCAddress1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents GbAdditional As System.Windows.Forms.GroupBox
+    Friend WithEvents CmbCLastName As System.Windows.Forms.ComboBox
+    Friend WithEvents CmbCFirstName As System.Windows.Forms.ComboBox
+    Friend WithEvents CbDifferentAddress As System.Windows.Forms.CheckBox
+    Friend WithEvents CmbCTitle As System.Windows.Forms.ComboBox
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents gbAAction As System.Windows.Forms.GroupBox
+    Friend WithEvents BtnACancel As System.Windows.Forms.Button
+    Friend WithEvents BtnANew As System.Windows.Forms.Button
+    Friend WithEvents GbARecord As System.Windows.Forms.GroupBox
+    Friend WithEvents BtnALast As System.Windows.Forms.Button
+    Friend WithEvents BtnANext As System.Windows.Forms.Button
+    Friend WithEvents BtnAPrev As System.Windows.Forms.Button
+    Friend WithEvents BtnAFirst As System.Windows.Forms.Button
+    Friend WithEvents GbConnections As System.Windows.Forms.GroupBox
+    Friend WithEvents BtnCSMS As System.Windows.Forms.Button
+    Friend WithEvents TbCEmail As System.Windows.Forms.TextBox
+    Friend WithEvents TbCMobile As System.Windows.Forms.TextBox
+    Friend WithEvents TbCPhone As System.Windows.Forms.TextBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents TPGeneral As System.Windows.Forms.TabPage
+    Friend WithEvents GbFormat As System.Windows.Forms.GroupBox
+    Friend WithEvents BtnEFContinue As System.Windows.Forms.Button
+    Friend WithEvents BtnEFRetry As System.Windows.Forms.Button
+    Friend WithEvents LblMatch2 As System.Windows.Forms.Label
+    Friend WithEvents LblMatch1 As System.Windows.Forms.Label
+    Friend WithEvents GBContact As System.Windows.Forms.GroupBox
+    Friend WithEvents BtnContact As System.Windows.Forms.Button
+    Friend WithEvents LblLastContact As System.Windows.Forms.Label
+    Friend WithEvents CbPermission As System.Windows.Forms.CheckBox
+    Friend WithEvents DtpLastContact As System.Windows.Forms.DateTimePicker
+    Friend WithEvents GbNotes As System.Windows.Forms.GroupBox
+    Friend WithEvents TbNotes As System.Windows.Forms.TextBox
+    Friend WithEvents GbConnection As System.Windows.Forms.GroupBox
+    Friend WithEvents BtnEMail As System.Windows.Forms.Button
+    Friend WithEvents LblMMatch As System.Windows.Forms.Label
+End Class
