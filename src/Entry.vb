@@ -62,7 +62,7 @@ Public Class Entry
                 ' This strips the file name off the full path and keeps the trailing separator,
                 ' e.g. "C:\Data\SA.mdb" minus "SA.mdb" gives "C:\Data\", so gs_DataPath &
                 ' gs_DBName rebuilds the full path.
-                gs_DataPath = Left(FilePathName, Len(FilePathName) - Len(gs_DBName))
+                gs_DataPath = Strings.Left(FilePathName, Len(FilePathName) - Len(gs_DBName))
                 gs_Connection = "Provider=Microsoft.jet.OLEDB.4.0; Data Source=" & gs_DataPath & gs_DBName
             End If
 
