@@ -191,8 +191,8 @@ Module Utility
             End With
 
             CmdInsert.CommandText =
-        "INSERT INTO Reminder ([Subject], [Comment], [RDate], [RTime], [User], [For]) " &
-                "VALUES (Subject, Comment, RDate, RTime, User, For);"
+        "INSERT INTO Reminder ([Subject], [Comment], [RDate], [RTime], [User], [For], [Done]) " &
+                "VALUES (?, ?, ?, ?, ?, ?, ?);"
             CmdInsert.CommandType = CommandType.Text
             CmdInsert.Connection = conn2
             CmdInsert.ExecuteNonQuery()
