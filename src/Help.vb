@@ -274,7 +274,7 @@ Public Class Help
     End Sub
 
     Private Sub TbParameter_TextChanged(sender As Object, e As EventArgs) Handles TbParameter.TextChanged
-
+        Help_Load(sender, e)
     End Sub
 
 

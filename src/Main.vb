@@ -235,7 +235,6 @@ Public Class Main
                 Me.Show()
                 WindowState = FormWindowState.Normal
                 NotifyIcon1.Visible = False
-                NotifyIcon1.Icon = Nothing
             End If
         Catch ex As Exception
             MessageBox.Show($"Error: {ex.Message}")
@@ -254,7 +253,6 @@ Public Class Main
                 Me.Show()
                 WindowState = FormWindowState.Normal
                 NotifyIcon1.Visible = False
-                NotifyIcon1.Icon = Nothing
             End If
         Catch ex As Exception
             MessageBox.Show($"Error: {ex.Message}")

@@ -603,8 +603,9 @@ Public Class Staff
         m_DataTable.Rows(m_RowPosition).Item("email") = TbEmail.Text
         m_DataTable.Rows(m_RowPosition).Item("UserStatus") = CmbStatus.Text
         m_DataTable.Rows(m_RowPosition).Item("UserComment") = TbComment.Text
-        ' Here matching boxes are enough to store a password, including two empty boxes.
-        If TbPassword.Text = TbPassword2.Text Then
+        ' Here matching boxes are enough to store a password, including two empty boxes. Boxes
+        ' still holding the stored (encoded) password leave it as it is.
+        If TbPassword.Text = TbPassword2.Text And TbPassword.Text <> m_DataTable.Rows(m_RowPosition).Item("UserPassword").ToString Then
             m_DataTable.Rows(m_RowPosition).Item("UserPassword") = Crypt(TbPassword.Text)
         End If
         If ChkCC.Checked = True Then

@@ -206,13 +206,15 @@ Module Utility
 
     ''' <summary>
     ''' Deletes every row the query returns and returns False when there are none. The query must
-    ''' include the key column so the command builder can generate the DELETE.
+    ''' include the key column so the command builder can generate the DELETE. Value, when given,
+    ''' fills the query's one ? parameter.
     ''' </summary>
-    Public Function DeleteDone(SQLQuery As String)
+    Public Function DeleteDone(SQLQuery As String, Optional Value As Object = Nothing)
 
         Dim conn2 As New OleDbConnection(gs_ConnectionR)
         Dim ds As System.Data.DataSet
         m_DA2 = New OleDbDataAdapter(SQLQuery, conn2)
+        If Value IsNot Nothing Then m_DA2.SelectCommand.Parameters.AddWithValue("?", Value)
         ds = New DataSet("Target")
 
         m_DA2.Fill(ds, "Target")
@@ -232,11 +234,13 @@ Module Utility
         Return True
     End Function
     ''' <summary>
-    ''' Deletes only the first row the query returns.
+    ''' Deletes only the first row the query returns, from the main database, where notes are kept.
+    ''' Value, when given, fills the query's one ? parameter.
     ''' </summary>
-    Public Function DeleteRow(SQLQuery As String)
+    Public Function DeleteRow(SQLQuery As String, Optional Value As Object = Nothing)
 
-        m_DA2 = New OleDbDataAdapter(SQLQuery, gc_RN)
+        m_DA2 = New OleDbDataAdapter(SQLQuery, gc_CN)
+        If Value IsNot Nothing Then m_DA2.SelectCommand.Parameters.AddWithValue("?", Value)
         Dim ds As DataSet
         ds = New DataSet("Target")
 
