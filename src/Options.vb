@@ -225,7 +225,7 @@ Partial Public Class Options
         End If
     End Sub
 
-    Private Sub TbClient_Validated(sender As Object, e As EventArgs)
+    Private Sub TbClient_Validated(sender As Object, e As EventArgs) Handles TbClient.Validated
         SetCFName()
     End Sub
 
@@ -246,13 +246,13 @@ Partial Public Class Options
         SetDBase()
     End Sub
 
-    Private Sub TbInvoiceID_Leave(sender As Object, e As EventArgs)
+    Private Sub TbInvoiceID_Leave(sender As Object, e As EventArgs) Handles TbInvoiceID.Leave
         ' The global is updated along with the registry so the new prefix applies in this session
         ' without reloading settings.
         gs_InvID = TbInvoiceID.Text
         My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Alvobex\ServiceAdmin", "InvID", TbInvoiceID.Text)
     End Sub
-    Private Sub TbInvoiceID2_Leave(sender As Object, e As EventArgs)
+    Private Sub TbInvoiceID2_Leave(sender As Object, e As EventArgs) Handles TbInvoiceID2.Leave
         gs_InvID2 = TbInvoiceID2.Text
         My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Alvobex\ServiceAdmin", "InvID2", TbInvoiceID2.Text)
     End Sub

@@ -4,7 +4,7 @@ Imports System.Drawing.Printing
 Partial Public Class Options
     Inherits System.Windows.Forms.Form
 
-    Private Sub Options_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Options_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
         GetToolTips()
         TbRoot.Text = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Alvobex\ServiceAdmin", "RootFolder", "")
@@ -389,15 +389,15 @@ Partial Public Class Options
         End If
     End Sub
 
-    Private Sub BtnChooseInvoice_Click(sender As Object, e As EventArgs)
+    Private Sub BtnChooseInvoice_Click(sender As Object, e As EventArgs) Handles BtnChooseInvoice.Click
         SetInvoice(0)
     End Sub
 
-    Private Sub BtnChooseInvoice2_Click(sender As Object, e As EventArgs)
+    Private Sub BtnChooseInvoice2_Click(sender As Object, e As EventArgs) Handles BtnChooseInvoice2.Click
         SetInvoice(2)
     End Sub
 
-    Private Sub BtnChooseInvoice3_Click(sender As Object, e As EventArgs)
+    Private Sub BtnChooseInvoice3_Click(sender As Object, e As EventArgs) Handles BtnChooseInvoice3.Click
         SetInvoice(3)
     End Sub
 
