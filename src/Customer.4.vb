@@ -4,6 +4,159 @@ Imports System.Data.OleDb
 Partial Public Class Customer
     Inherits System.Windows.Forms.Form
 
+    Private Sub AddressClear()
+        CmbCTitle.Text = ""
+        CmbCFirstName.Text = ""
+        CmbCLastName.Text = ""
+        CbDifferentAddress.Checked = False
+        GbCAddress.Visible = False
+        LblAddressAdd.Visible = True
+        TbCAddress1.Text = ""
+        TbCAddress2.Text = ""
+        TbCAddress3.Text = ""
+        CmbCCity.Text = ""
+        CmbCCounty.Text = ""
+        TbCPostcode.Text = ""
+        TbCPhone.Text = ""
+        TbCMobile.Text = ""
+        TbCEmail.Text = ""
+    End Sub
+    Private Sub AddressDataLoad()
+        ' The contact rows of the current customer, read by AddressShowCurrent and the record buttons.
+        m_DataTable2 = New DataTable
+        Using cn As New OleDbConnection(gs_Connection)
+            cn.Open()
+            Using da As OleDbDataAdapter = New OleDbDataAdapter("SELECT * FROM Contact WHERE CuID = ? ORDER BY ContactID", cn)
+                da.SelectCommand.Parameters.AddWithValue("@CuID", gl_CUId)
+                da.Fill(m_DataTable2)
+            End Using
+            cn.Close()
+        End Using
+    End Sub
+    Private Sub AddressMode()
+        ' A contact field edited on an unchanged record starts a contact edit; adding stays adding.
+        If m_Editstate = Edit_Data.Ready Then SetMode(Edit_Data.Editing)
+    End Sub
+    Private Sub AddressSaveNew()
+        Dim DTable As New DataTable
+        m_DA3 = New OleDbDataAdapter("SELECT * FROM Contact WHERE CuID = ?", gc_CN)
+        m_DA3.SelectCommand.Parameters.AddWithValue("@CuID", gl_CUId)
+        m_CB3 = New OleDbCommandBuilder(m_DA3)
+        m_DA3.Fill(DTable)
+        Dim datarow As DataRow = DTable.NewRow
+        datarow("CuID") = gl_CUId
+        datarow("Title") = CmbCTitle.Text & ""
+        datarow("Contact") = CmbCFirstName.Text & ""
+        datarow("LastName") = CmbCLastName.Text & ""
+        datarow("DifferentAddress") = CbDifferentAddress.CheckState
+        datarow("Address1") = TbCAddress1.Text & ""
+        datarow("Address2") = TbCAddress2.Text & ""
+        datarow("Address3") = TbCAddress3.Text & ""
+        datarow("City") = CmbCCity.Text & ""
+        datarow("County") = CmbCCounty.Text & ""
+        datarow("Postcode") = TbCPostcode.Text & ""
+        datarow("Phone") = TbCPhone.Text & ""
+        datarow("Mobile") = TbCMobile.Text & ""
+        datarow("Email") = TbCEmail.Text & ""
+        DTable.Rows.Add(datarow)
+        m_DA3.Update(DTable)
+        AddressDataLoad()
+        AutohideMsg("New address record saved", -1)
+    End Sub
+    Private Sub AddressShowCurrent()
+        ' With no contacts, the person fields are disabled.
+        If m_DataTable2.Rows.Count = 0 Then
+            SetRef(0, 0)
+            CmbCTitle.Enabled = False
+            CmbCFirstName.Enabled = False
+            CmbCLastName.Enabled = False
+        Else
+            CmbCTitle.Enabled = True
+            CmbCFirstName.Enabled = True
+            CmbCLastName.Enabled = True
+            With m_DataTable2
+                CmbCTitle.Text = .Rows(m_RowPosition2)("Title") & ""
+                CmbCFirstName.Text = .Rows(m_RowPosition2)("Contact") & ""
+                CmbCLastName.Text = .Rows(m_RowPosition2)("LastName") & ""
+                If .Rows(m_RowPosition2)("DifferentAddress") = True Then
+                    GbCAddress.Visible = True
+                    CbDifferentAddress.Checked = True
+                    LblAddressAdd.Visible = False
+                Else
+                    GbCAddress.Visible = False
+                    CbDifferentAddress.Checked = False
+                    LblAddressAdd.Visible = True
+                End If
+                TbCAddress1.Text = .Rows(m_RowPosition2)("Address1") & ""
+                TbCAddress2.Text = .Rows(m_RowPosition2)("Address2") & ""
+                TbCAddress3.Text = .Rows(m_RowPosition2)("Address3") & ""
+                CmbCCity.Text = .Rows(m_RowPosition2)("City") & ""
+                CmbCCounty.Text = .Rows(m_RowPosition2)("County") & ""
+                TbCPostcode.Text = .Rows(m_RowPosition2)("Postcode") & ""
+                TbCPhone.Text = .Rows(m_RowPosition2)("Phone") & ""
+                TbCMobile.Text = .Rows(m_RowPosition2)("Mobile") & ""
+                TbCEmail.Text = .Rows(m_RowPosition2)("Email") & ""
+                GbARecord.Text = "Record " & m_AddressCount & " Of " & .Rows.Count
+            End With
+        End If
+    End Sub
+    Private Sub AddressUpdate(ByVal CurrentTab As Integer)
+        ' Selects the contact being edited, whose ID GetContactID found on entering state 12.
+        m_DA3 = New OleDbDataAdapter("SELECT * FROM Contact WHERE CuID = ? AND ContactID = ?", gc_CN)
+        m_DA3.SelectCommand.Parameters.AddWithValue("@CuID", gl_CUId)
+        m_DA3.SelectCommand.Parameters.AddWithValue("@ContactID", m_ContactID)
+        m_CB3 = New OleDbCommandBuilder(m_DA3)
+        m_DataTable3 = New DataTable
+        m_DA3.Fill(m_DataTable3)
+        If m_Editstate = 12 And CurrentTab = 2 Then
+            With m_DataTable3
+                .Rows(0)("Title") = CmbCTitle.Text & ""
+                .Rows(0)("Contact") = CmbCFirstName.Text & ""
+                .Rows(0)("LastName") = CmbCLastName.Text & ""
+                .Rows(0)("DifferentAddress") = CbDifferentAddress.CheckState
+                If CbDifferentAddress.Checked Then
+                    .Rows(0)("Address1") = TbCAddress1.Text & ""
+                    .Rows(0)("Address2") = TbCAddress2.Text & ""
+                    .Rows(0)("Address3") = TbCAddress3.Text & ""
+                    .Rows(0)("City") = CmbCCity.Text & ""
+                    .Rows(0)("County") = CmbCCounty.Text & ""
+                    .Rows(0)("Postcode") = TbCPostcode.Text & ""
+                End If
+                .Rows(0)("Phone") = TbCPhone.Text & ""
+                .Rows(0)("Mobile") = TbCMobile.Text & ""
+                .Rows(0)("Email") = TbCEmail.Text & ""
+            End With
+        End If
+        m_DA3.Update(m_DataTable3)
+        SetMode(0)
+        AddressDataLoad()
+        AutohideMsg("Address record updated", -1)
+    End Sub
+    Private Sub CombosFill()
+        CmbTitle.Items.Clear()
+        CmbFirstName.Items.Clear()
+        CmbLastName.Items.Clear()
+        CmbCity.Items.Clear()
+        CmbCounty.Items.Clear()
+        FillCombo("SELECT DISTINCT [Title] FROM Customer ORDER BY [Title]", "Title", CmbTitle, True)
+        FillCombo("SELECT DISTINCT [FirstName] FROM Customer ORDER BY [FirstName]", "FirstName", CmbFirstName, True)
+        FillCombo("SELECT DISTINCT [LastName] FROM Customer ORDER BY [LastName]", "LastName", CmbLastName, True)
+        FillCombo("SELECT DISTINCT [City] FROM Customer ORDER BY [City]", "City", CmbCity, True)
+        FillCombo("SELECT DISTINCT [County] FROM Customer ORDER BY [County]", "County", CmbCounty, True)
+
+        ' Names on Addresses tab
+        CmbCTitle.Items.Clear()
+        CmbCFirstName.Items.Clear()
+        CmbCLastName.Items.Clear()
+        CmbCCity.Items.Clear()
+        CmbCCounty.Items.Clear()
+        FillCombo("SELECT DISTINCT [Title] FROM Customer ORDER BY [Title]", "Title", CmbCTitle, True)
+        FillCombo("SELECT DISTINCT [FirstName] FROM Customer ORDER BY [FirstName]", "FirstName", CmbCFirstName, True)
+        FillCombo("SELECT DISTINCT [LastName] FROM Customer ORDER BY [LastName]", "LastName", CmbCLastName, True)
+        FillCombo("SELECT DISTINCT [City] FROM Customer ORDER BY [City]", "City", CmbCCity, True)
+        FillCombo("SELECT DISTINCT [County] FROM Customer ORDER BY [County]", "County", CmbCCounty, True)
+        AutohideMsg("Combos filled", -1)
+    End Sub
     '06/09/09 -  Headers changed
     Private Sub CustomerDataLoad()
 
@@ -113,6 +266,17 @@ Partial Public Class Customer
         m_Editstate = 0
         AutohideMsg("Customer data loaded", -1)
 
+    End Sub
+    Private Sub Customer_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        ' Openers set TbParameter1 before Show: "1" adds a new customer, "0" shows gl_CUId.
+        CombosFill()
+        GetTooltips()
+        If TbParameter1.Text = 1 Then
+            SetMode(1)
+        Else
+            CustomerDataLoad()
+            AddressDataLoad()
+        End If
     End Sub
     Private Sub Customer_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MouseEnter
         ' Hides the MainSelect1 form whenever the pointer enters or moves over this form.

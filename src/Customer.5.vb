@@ -123,7 +123,7 @@ Partial Public Class Customer
                 ' pay more than total outstanding
                 If MsgBox("Clear balance on chosen invoice?", MsgBoxStyle.YesNo, "Question") = MsgBoxResult.Yes Then
                     ' achieve the balance of this invoice
-                    decPayments = decBalance
+                    decPayments = decBalance + decPayments
                     ' Whatever is left after clearing this invoice stays in TbPayment for the next
                     ' one. Example: 100 entered against a balance of 40 leaves 60.
                     TbPayment.Text = CStr(CDbl(TbPayment.Text) - CDbl(decBalance))
@@ -261,10 +261,11 @@ ErrHand:
                     GoTo NoQ
                 End If
             Else
-                If DGVInvoice.Rows.Count > 0 Then
-                    DR = DGVInvoice.CurrentRow.Index
-                    gl_CUId = DGVInvoice("CUId", DR).Value
-                    gl_InvoiceId = DGVInvoice("InvNo", DR).Value
+                Dim DGV As DataGridView = If(Mode = "Payment", DGVPayment, DGVInvoice)
+                If DGV.Rows.Count > 0 Then
+                    DR = DGV.CurrentRow.Index
+                    gl_CUId = DGV("CUId", DR).Value
+                    gl_InvoiceId = DGV("InvNo", DR).Value
                 Else
                     GoTo NoQ
                 End If

@@ -33,8 +33,10 @@ Partial Public Class Customer
                 .Rows(0)("Payments") = 0
             End If
         End With
-        ' The write goes through the form-level m_DA. The local adapter above only reads and is
-        ' gone by this point.
+        ' The write goes through m_DA, set here on the same Invoice select. The local adapter above
+        ' only reads and is gone by this point.
+        m_DA = New OleDbDataAdapter(SelectString, gc_CN)
+        m_CB = New OleDbCommandBuilder(m_DA)
         m_DA.Update(m_DataTable)
         DGVInvoice.Refresh()
 
@@ -167,7 +169,21 @@ Partial Public Class Customer
             AddressShowCurrent()
         End If
     End Sub
-    Private Sub BtnChooseFolder_Click(sender As Object, e As EventArgs)
+    Private Sub BtnCalendar_Click(sender As Object, e As EventArgs) Handles BtnCalendar.Click
+        ' Writes the selected history visit (date and time, title) to the calendar.
+        Try
+            With DGVHistory.CurrentRow
+                Dim StartPoint As Date = CDate(Format(.Cells("VisitDate").Value, "d") & " " & .Cells("VisitTime").Value)
+                Dim Calendar As New ClsCalendar
+                Calendar.UpdateCalendarEvent(StartPoint, .Cells("Title").Value & "")
+            End With
+            AutohideMsg("Visit written to the calendar", 0)
+        Catch EX As Exception
+            WriteLogFile("Error in Customer/BtnCalendar_Click", 2, 1)
+            MessageBox.Show(System.String.Format("Error: {0}", EX.Message))
+        End Try
+    End Sub
+    Private Sub BtnChooseFolder_Click(sender As Object, e As EventArgs) Handles BtnChooseFolder.Click
         Dim RootF As String = gs_CFName
         Dim strSQL As String = "SELECT [FolderPath], [CuID] FROM Customer WHERE CuID = " & gl_CUId
         With FolderBrowserDialog1
@@ -197,22 +213,22 @@ Partial Public Class Customer
         End With
     End Sub
     Private Sub BtnClose_Click(sender As Object, e As EventArgs) Handles BtnClose.Click
-        ' Only states 1, 2, 11 and 12 prompt to keep changes. 1 and 2 update an existing customer
-        ' or person, and 11 and 12 save a new one. Every other state closes without asking.
+        ' Only states 1, 2, 11 and 12 prompt to keep changes. 1 and 2 save a new customer or
+        ' person, and 11 and 12 update an existing one. Every other state closes without asking.
         Select Case m_Editstate
             Case 0
             Case 1
-                If MsgBox("Update Customer record before closing?", MsgBoxStyle.YesNo, "Question") = vbYes Then CustomerUpdate(TabControl1.TabIndex)
+                If MsgBox("Save Customer record before closing?", vbYesNo, "Question") = vbYes Then CustomerSave()
             Case 2
-                If MsgBox("Update Person record before closing?", vbYesNo, "Question") = vbYes Then AddressUpdate(TabControl1.TabIndex)
+                If MsgBox("Save Person record before closing?", vbYesNo, "Question") = vbYes Then AddressSaveNew()
             Case 3
             Case 4
             Case 5
             Case 6
             Case 11
-                If MsgBox("Save Customer record before closing?", vbYesNo, "Question") = vbYes Then CustomerSave()
+                If MsgBox("Update Customer record before closing?", MsgBoxStyle.YesNo, "Question") = vbYes Then CustomerUpdate(TabControl1.SelectedIndex + 1)
             Case 12
-                If MsgBox("Save Person record before closing?", vbYesNo, "Question") = vbYes Then AddressSaveNew()
+                If MsgBox("Update Person record before closing?", vbYesNo, "Question") = vbYes Then AddressUpdate(TabControl1.SelectedIndex + 1)
             Case 13
         End Select
         ' Adapters are released and the Invoice form closed before this form closes.
@@ -221,6 +237,10 @@ Partial Public Class Customer
         Invoice.Close()
         Me.Close()
 
+    End Sub
+    Private Sub BtnContact_Click(sender As Object, e As EventArgs) Handles BtnContact.Click
+        ' Today is turned into text in the current culture's date format.
+        DtpLastContact.Text = Today
     End Sub
     Private Sub BtnContinue_Click(sender As Object, e As EventArgs) Handles BtnContinue.Click
         gbDuplicate.Visible = False
@@ -249,7 +269,7 @@ Partial Public Class Customer
             AutohideMsg("No quotes to convert!", 0)
         End If
     End Sub
-    Private Sub BtnCreateDocFolder_Click(sender As Object, e As EventArgs)
+    Private Sub BtnCreateDocFolder_Click(sender As Object, e As EventArgs) Handles BtnCreateDocFolder.Click
         Dim RootF As String = gs_CFName
         Dim strSQL As String = "SELECT [FolderPath], [CuID] FROM Customer WHERE CuID = " & gl_CUId
         If RootF = "" Then
@@ -279,7 +299,7 @@ Partial Public Class Customer
             Exit Sub
         End If
     End Sub
-    Private Sub BtnDocDelete_Click(sender As Object, e As EventArgs)
+    Private Sub BtnDocDelete_Click(sender As Object, e As EventArgs) Handles BtnDocDelete.Click
         Dim strFiles As String
         If MsgBox("Delete the selected file(s), are you sure?", vbYesNo, "Question") <> vbYes Then Exit Sub
         For Each row As DataGridViewRow In DGVDocs.SelectedRows
@@ -319,7 +339,7 @@ Partial Public Class Customer
         Else
         End If
     End Sub
-    Private Sub BtnEMail_Click(sender As Object, e As EventArgs)
+    Private Sub BtnEMail_Click(sender As Object, e As EventArgs) Handles BtnEMail.Click
         If TbEMail.Text = "" Then
             AutohideMsg("No address entry available" & vbCrLf & "Please correct and retry", 0)
             Exit Sub
@@ -342,7 +362,7 @@ Partial Public Class Customer
         History.MdiParent = Main
         History.Show()
     End Sub
-    Private Sub btnImportFiles_Click(sender As Object, e As EventArgs)
+    Private Sub btnImportFiles_Click(sender As Object, e As EventArgs) Handles BtnImportFiles.Click
         Dim MoveTo As String = ""
         Dim RootF As String = gs_RootFolder
         Dim strSQL As String = "SELECT [FolderPath], [CuID] FROM Customer WHERE CuID = " & gl_CUId
@@ -350,9 +370,9 @@ Partial Public Class Customer
             AutohideMsg("Please choose Options/Locations/RootFolder first", 0)
             Exit Sub
         End If
-        ' This path follows its own pattern, not SetCFSuffix: no space and a fixed "\Clients\"
-        ' level. Root "D:\Root" gives "D:\Root\Clients\DOEJan-42". The folder is not created here.
-        Dim ClientFolder As String = RootF & "\Clients\" & UCase(CmbLastName.Text) & CmbFirstName.Text & "-" & gl_CUId
+        ' Files go into the client folder shown in TbDocsPath, which is the one listed. The folder
+        ' is not created here.
+        Dim ClientFolder As String = TbDocsPath.Text
         With OpenFD
             .Multiselect = True
             If .ShowDialog() = DialogResult.OK Then
@@ -490,7 +510,7 @@ Partial Public Class Customer
     Private Sub CmbCCity_KeyPress(sender As Object, e As KeyPressEventArgs) Handles CmbCCity.KeyPress
         e.KeyChar = GetChar(e.KeyChar)
     End Sub
-    Private Sub CmbCCity_KeyUp(sender As Object, e As KeyEventArgs)
+    Private Sub CmbCCity_KeyUp(sender As Object, e As KeyEventArgs) Handles CmbCCity.KeyUp
         Call AddressMode()
     End Sub
 
@@ -513,7 +533,7 @@ Partial Public Class Customer
         e.KeyChar = GetChar(e.KeyChar)
     End Sub
 
-    Private Sub CmbCCounty_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs)
+    Private Sub CmbCCounty_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles CmbCCounty.KeyUp
         If m_Editstate = 0 Then SetMode(12)
         Call AddressMode()
     End Sub
@@ -521,24 +541,24 @@ Partial Public Class Customer
     Private Sub CmbCCounty_MouseUp(sender As Object, e As MouseEventArgs) Handles CmbCCounty.MouseUp
         If CmbCCounty.SelectionStart = 0 Then gc_Action = True Else gc_Action = False
     End Sub
-    Private Sub CmbCFirstName_Enter(sender As Object, e As EventArgs)
+    Private Sub CmbCFirstName_Enter(sender As Object, e As EventArgs) Handles CmbCFirstName.Enter
         If Len(CmbCFirstName.Text) = 0 Then gc_Action = True
     End Sub
-    Private Sub CmbCFirstName_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub CmbCFirstName_KeyPress(sender As Object, e As KeyPressEventArgs) Handles CmbCFirstName.KeyPress
         e.KeyChar = GetChar(e.KeyChar)
     End Sub
 
-    Private Sub CmbCFirstName_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs)
+    Private Sub CmbCFirstName_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles CmbCFirstName.KeyUp
         If m_Editstate = 0 Then SetMode(12)
         AddressMode()
     End Sub
 
-    Private Sub CmbCFirstName_MouseClick(sender As Object, e As MouseEventArgs)
+    Private Sub CmbCFirstName_MouseClick(sender As Object, e As MouseEventArgs) Handles CmbCFirstName.MouseClick
         If m_Editstate = 0 Then
             SetMode(12)
         End If
     End Sub
-    Private Sub CmbCFirstName_MouseUp(sender As Object, e As MouseEventArgs)
+    Private Sub CmbCFirstName_MouseUp(sender As Object, e As MouseEventArgs) Handles CmbCFirstName.MouseUp
         If CmbCFirstName.SelectionStart = 0 Then gc_Action = True Else gc_Action = False
     End Sub
     Private Sub CmbCity_Enter(sender As Object, e As EventArgs) Handles CmbCity.Enter

@@ -180,7 +180,7 @@ Partial Public Class Customer
         If m_Editstate = 0 Then SetMode(11)
     End Sub
 
-    Private Sub DGVDocs_DoubleClick(ByVal sender As Object, e As EventArgs)
+    Private Sub DGVDocs_DoubleClick(ByVal sender As Object, e As EventArgs) Handles DGVDocs.DoubleClick
         ' Cells(1) holds the file name relative to TbDocsPath.
         Dim lc_Uri As String = TbDocsPath.Text & "\" & DGVDocs.CurrentRow.Cells(1).Value
 
@@ -240,9 +240,9 @@ Partial Public Class Customer
     Private Sub DGVInvoice_CellMouseUp(ByVal sender As System.Object, e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DGVInvoice.CellMouseUp
         ' Any error, such as there being no current cell, ends the handler without a message.
         On Error GoTo ExitHere
-        ' Only a click in column 16 toggles payment. Gb_Paid is set to the inverse of the row's
+        ' Only a click in column 7 (Paid) toggles payment. Gb_Paid is set to the inverse of the row's
         ' Paid value, because it holds the state being applied.
-        If DGVInvoice.CurrentCell.ColumnIndex = 16 Then
+        If DGVInvoice.CurrentCell.ColumnIndex = 7 Then
             gl_InvoiceId = DGVInvoice.Item("InvNo", DGVInvoice.CurrentRow.Index).Value
             If DGVInvoice.Item("Paid", DGVInvoice.CurrentRow.Index).Value = True Then
                 Gb_Paid = False
@@ -596,13 +596,13 @@ ExitHere:
         AddressMode()
     End Sub
 
-    Private Sub TbDocsPath_Enter(ByVal sender As Object, e As EventArgs)
+    Private Sub TbDocsPath_Enter(ByVal sender As Object, e As EventArgs) Handles TbDocsPath.Enter
         m_DataChanged = False
     End Sub
-    Private Sub TbDocsPath_TextChanged(ByVal sender As Object, e As EventArgs)
+    Private Sub TbDocsPath_TextChanged(ByVal sender As Object, e As EventArgs) Handles TbDocsPath.TextChanged
         m_DataChanged = True
     End Sub
-    Private Sub TbDocsPath_Leave(ByVal sender As Object, e As EventArgs)
+    Private Sub TbDocsPath_Leave(ByVal sender As Object, e As EventArgs) Handles TbDocsPath.Leave
         Dim lc_sql As String
 
         ' The update is written only when the text changed since the box was entered and

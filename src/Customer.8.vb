@@ -165,11 +165,7 @@ Partial Public Class Customer
         GbARecord.Enabled = True
     End Sub
 
-    ''' <summary>
-    ''' This has no Handles clause, so it runs only if it is attached to an event elsewhere with
-    ''' AddHandler.
-    ''' </summary>
-    Private Sub TPDocuments_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TPDocuments_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TPDocuments.Enter
         Dim lsProgress As String
         Dim lsDocsPath As String
         lsProgress = "1 Initialize TpDocuments_Enter"
@@ -281,7 +277,7 @@ Partial Public Class Customer
         End If
     End Sub
 
-    Private Sub BtnPrintAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnPrintAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPrintAll.Click
         Dim ls As String = "Print all History records?"
         If MsgBox(ls, MsgBoxStyle.YesNo, "Question") = MsgBoxResult.Yes Then
             'Load the form
@@ -312,7 +308,7 @@ Partial Public Class Customer
         ppd.ShowDialog()
     End Sub
 
-    Private Sub TSMAttachToEmail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TSMAttachToEmail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSMAttachToEmail.Click
 
         'Crude check on valid address
         If TbEmail.Text = "" Then

@@ -150,4 +150,8 @@ Partial Class Customer
     ''' </summary>
     Private m_DataChanged As Boolean
 
+    ' Set when Backspace is pressed in TbCAddress1, TbCAddress2, TbCAddress3 or TbCompany, which
+    ' stops AutoCaps for that box.
+    Private ae, af, ag, ah As Boolean
+
 End Class

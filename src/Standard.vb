@@ -557,6 +557,19 @@ Module Standard
         Return bResult
     End Function
 
+    ' The edit states of the Customer form (m_Editstate, SetMode)
+    Public Enum Edit_Data
+        Ready = 0
+        Adding = 2
+        TextChanged = 11
+        Editing = 12
+    End Enum
+
+    ' IsRegexMatch modes
+    Public Enum Format_String
+        Phone = 1
+    End Enum
+
     '**
     'Check that a string matches either a phone or email format. 
     '
