@@ -16,6 +16,20 @@ Partial Public Class Supplier
 #Region "Address Tab"
 
 #Region "Load / Close"
+    ''' <summary>
+    ''' The callers set TbParameter1 before Show: 1 opens a new Supplier, 0 shows the Supplier gl_SUId.
+    ''' </summary>
+    Private Sub Supplier_Load(sender As Object, e As EventArgs) Handles Me.Load
+        CombosFill()
+        GetTooltips()
+        If TbParameter1.Text = 1 Then
+            SetMode(1)
+        Else
+            SupplierDataLoad()
+            AddressDataLoad()
+        End If
+    End Sub
+
 #Region "screen build / update"
     Private Sub SetListView()
         ListView1.Clear()
@@ -251,6 +265,83 @@ Partial Public Class Supplier
         AutoHideMsg("Address record updated", -1)
     End Sub
 
+    ''' <summary>
+    ''' Fills m_DataTable2 with this supplier's contacts (SuID = gl_SUId), in the order they were added.
+    ''' </summary>
+    Private Sub AddressDataLoad()
+        Dim dt As New DataTable
+        Using cn = New OleDb.OleDbConnection(gs_Connection)
+            cn.Open()
+            Using da = New OleDb.OleDbDataAdapter("SELECT * FROM Contact WHERE SuID = ? ORDER BY ContactID", cn)
+                da.SelectCommand.Parameters.AddWithValue("?", gl_SUId)
+                da.Fill(dt)
+            End Using
+            cn.Close()
+        End Using
+        m_DataTable2 = dt
+    End Sub
+
+    ''' <summary>
+    ''' Blanks the contact boxes for a new person.
+    ''' </summary>
+    Private Sub AddressClear()
+        CmbCTitle.Text = ""
+        CmbCFirstName.Text = ""
+        CmbCLastName.Text = ""
+        CbDifferentAddress.Checked = False
+        GbCAddress.Visible = False
+        LblAddressAdd.Visible = True
+        TbCAddress1.Text = ""
+        TbCAddress2.Text = ""
+        TbCAddress3.Text = ""
+        CmbCCity.Text = ""
+        CmbCCounty.Text = ""
+        TbCPostcode.Text = ""
+        TbCPhone.Text = ""
+        TbCMobile.Text = ""
+        TbCEmail.Text = ""
+    End Sub
+
+    ''' <summary>
+    ''' Adds the new person as a Contact row of this supplier, with the columns AddressUpdate writes,
+    ''' then reloads the contacts and points at the new one, the last row.
+    ''' </summary>
+    Private Sub AddressSaveNew()
+        m_DA3 = New OleDb.OleDbDataAdapter("SELECT * FROM Contact WHERE SuID = ?", gc_CN)
+        m_DA3.SelectCommand.Parameters.AddWithValue("?", gl_SUId)
+        m_CB3 = New OleDb.OleDbCommandBuilder(m_DA3)
+        m_DataTable3 = New DataTable
+        m_DA3.Fill(m_DataTable3)
+        Dim row As DataRow = m_DataTable3.NewRow()
+        row("SuID") = gl_SUId
+        row("Title") = CmbCTitle.Text & ""
+        row("Contact") = CmbCFirstName.Text & ""
+        row("LastName") = CmbCLastName.Text & ""
+        row("DifferentAddress") = CbDifferentAddress.Checked
+        row("Address1") = TbCAddress1.Text & ""
+        row("Address2") = TbCAddress2.Text & ""
+        row("Address3") = TbCAddress3.Text & ""
+        row("City") = CmbCCity.Text & ""
+        row("County") = CmbCCounty.Text & ""
+        row("Postcode") = TbCPostcode.Text & ""
+        row("Phone") = TbCPhone.Text & ""
+        row("Mobile") = TbCMobile.Text & ""
+        row("Email") = TbCEmail.Text & ""
+        m_DataTable3.Rows.Add(row)
+        m_DA3.Update(m_DataTable3)
+        AddressDataLoad()
+        m_RowPosition2 = m_DataTable2.Rows.Count - 1
+        m_AddressCount = m_DataTable2.Rows.Count
+        AutoHideMsg("New address record saved", -1)
+    End Sub
+
+    ''' <summary>
+    ''' A contact field was edited: a displayed person moves to editing (12); an add (2) stays as it is.
+    ''' </summary>
+    Private Sub AddressMode()
+        If m_Editstate = 0 Then SetMode(12)
+    End Sub
+
 
 #End Region 'unchanged CustomerAdmin code
 
@@ -393,6 +484,13 @@ Partial Public Class Supplier
     End Sub
 
     Private Sub BtnContinue_Click(sender As Object, e As EventArgs) Handles BtnContinue.Click
+        gbDuplicate.Visible = False
+        If MessageBox.Show("Save new record?", "Question", MessageBoxButtons.YesNo) = DialogResult.Yes Then
+            SupplierSave()
+        Else
+            AutohideMsg("Abandoning record and closing Form", 0)
+            Me.Close()
+        End If
     End Sub
 
     Private Sub BtnCreateDocFolder_Click(sender As Object, e As EventArgs) Handles BtnCreateDocFolder.Click
@@ -506,6 +604,23 @@ Partial Public Class Supplier
         History.Show()
     End Sub
 
+    ''' <summary>
+    ''' Writes the selected visit (its date and time, with its title) to the calendar.
+    ''' </summary>
+    Private Sub BtnCalendar_Click(sender As Object, e As EventArgs) Handles BtnCalendar.Click
+        If DGVHistory.CurrentRow Is Nothing Then Exit Sub
+        Dim iRow As Integer = DGVHistory.CurrentRow.Index
+        Try
+            Dim StartPoint As Date = CDate(DGVHistory("VisitDate", iRow).Value).ToShortDateString & " " & DGVHistory("VisitTime", iRow).Value
+            Dim Calendar As New ClsCalendar
+            Calendar.UpdateCalendarEvent(StartPoint, DGVHistory("Title", iRow).Value & "")
+            AutoHideMsg("Visit written to the calendar", 0)
+        Catch ex As Exception
+            WriteLogFile("Error in Supplier/BtnCalendar_Click", 2, 1)
+            MessageBox.Show(String.Format("Error: {0}", ex.Message))
+        End Try
+    End Sub
+
 #End Region
 
 #Region "Document Import"
@@ -560,7 +675,7 @@ Partial Public Class Supplier
 
 #Region "SMS Buttons"
 
-    Private Sub BtnSMS_Click(sender As Object, e As EventArgs)
+    Private Sub BtnSMS_Click(sender As Object, e As EventArgs) Handles BtnSMS.Click
         ' The name and mobile are copied into the SMS form before it is shown inside Main.
         SendSMS.MdiParent = Main
         SendSMS.TbName.Text = CmbFirstName.Text & " " & CmbLastName.Text
@@ -624,7 +739,7 @@ Partial Public Class Supplier
         e.KeyChar = GetChar(e.KeyChar)
     End Sub
 
-    Private Sub CmbCCity_KeyUp(sender As Object, e As KeyEventArgs)
+    Private Sub CmbCCity_KeyUp(sender As Object, e As KeyEventArgs) Handles CmbCCity.KeyUp
         AddressMode()
     End Sub
 
@@ -658,7 +773,7 @@ Partial Public Class Supplier
         e.KeyChar = GetChar(e.KeyChar)
     End Sub
 
-    Private Sub CmbCCounty_KeyUp(sender As Object, e As KeyEventArgs)
+    Private Sub CmbCCounty_KeyUp(sender As Object, e As KeyEventArgs) Handles CmbCCounty.KeyUp
         If m_Editstate = 0 Then
             SetMode(12)         'Refdate - editing address record
         End If
@@ -717,24 +832,24 @@ Partial Public Class Supplier
 #End Region
 
 #Region "screen details tab - left side"
-    Private Sub CmbCity_Enter(sender As Object, e As EventArgs)
+    Private Sub CmbCity_Enter(sender As Object, e As EventArgs) Handles CmbCity.Enter
         If Len(CmbCity.Text) = 0 Then
             gc_Action = True
         End If
     End Sub
 
-    Private Sub CmbCity_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub CmbCity_KeyPress(sender As Object, e As KeyPressEventArgs) Handles CmbCity.KeyPress
         e.KeyChar = GetChar(e.KeyChar)
     End Sub
 
-    Private Sub CmbCity_KeyUp(sender As Object, e As KeyEventArgs)
+    Private Sub CmbCity_KeyUp(sender As Object, e As KeyEventArgs) Handles CmbCity.KeyUp
         If m_Editstate = 0 Then
             SetMode(11)         'Refdate - editing current record
         End If
 
     End Sub
 
-    Private Sub CmbCity_MouseUp(sender As Object, e As MouseEventArgs)
+    Private Sub CmbCity_MouseUp(sender As Object, e As MouseEventArgs) Handles CmbCity.MouseUp
         If CmbCity.SelectionStart = 0 Then
             gc_Action = True
         Else
@@ -742,23 +857,23 @@ Partial Public Class Supplier
         End If
     End Sub
 
-    Private Sub CmbCounty_Enter(sender As Object, e As EventArgs)
+    Private Sub CmbCounty_Enter(sender As Object, e As EventArgs) Handles CmbCounty.Enter
         If Len(CmbCounty.Text) = 0 Then
             gc_Action = True
         End If
     End Sub
 
-    Private Sub CmbCounty_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub CmbCounty_KeyPress(sender As Object, e As KeyPressEventArgs) Handles CmbCounty.KeyPress
         e.KeyChar = GetChar(e.KeyChar)
     End Sub
 
-    Private Sub CmbCounty_KeyUp(sender As Object, e As KeyEventArgs)
+    Private Sub CmbCounty_KeyUp(sender As Object, e As KeyEventArgs) Handles CmbCounty.KeyUp
         If m_Editstate = 0 Then
             SetMode(11)         'Refdate - editing current record
         End If
     End Sub
 
-    Private Sub CmbCounty_MouseClick(sender As Object, e As MouseEventArgs)
+    Private Sub CmbCounty_MouseClick(sender As Object, e As MouseEventArgs) Handles CmbCounty.MouseClick
         If m_Editstate = 0 Then
             SetMode(11)         'Refdate - editing current record 
         End If

@@ -3,7 +3,7 @@ Partial Public Class Supplier
 
     'Data Entry and display controls
 
-    Private Sub CmbCounty_MouseUp(sender As Object, e As MouseEventArgs)
+    Private Sub CmbCounty_MouseUp(sender As Object, e As MouseEventArgs) Handles CmbCounty.MouseUp
         ' gc_Action is True when the caret sits at the very start of the text and False otherwise.
         ' The Enter handlers also set it True for an empty box.
         If CmbCounty.SelectionStart = 0 Then
@@ -315,44 +315,60 @@ Partial Public Class Supplier
     End Sub
 
     Private Sub LbDuplicate_DoubleClick(sender As Object, e As EventArgs) Handles LbDuplicate.DoubleClick
+        Dim lc_SelectedSupplier As String
+        Dim lnPosition As Integer
 
+        ' Items read "Address1, Postcode (SUId)": the id is taken from between the first "(" and
+        ' the closing ")".
+        lc_SelectedSupplier = LbDuplicate.SelectedItem
+        lc_SelectedSupplier = Strings.Left(lc_SelectedSupplier, Len(lc_SelectedSupplier) - 1)
+        lnPosition = lc_SelectedSupplier.IndexOf("(")
+        lc_SelectedSupplier = Strings.Right(lc_SelectedSupplier, Len(lc_SelectedSupplier) - (lnPosition + 1))
+
+        gl_SUId = Val(lc_SelectedSupplier)
+        Dim newInstance As Supplier = New Supplier
+        newInstance.TbParameter1.Text = 0
+        newInstance.MdiParent = Main
+        newInstance.BringToFront()
+        newInstance.Show()
+        Me.Close()
     End Sub
 
-    Private Sub TbAddress1_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TbAddress1_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TbAddress1.Enter
         If Len(TbAddress1.Text) = 0 Then gc_Action = True
     End Sub
 
 
-    Private Sub TbAddress1_keypress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TbAddress1_keypress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TbAddress1.KeyPress
 
         e.KeyChar = GetChar(e.KeyChar)
 
     End Sub
 
-    Private Sub TbAddress1_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TbAddress1_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TbAddress1.KeyUp
 
         If m_Editstate = 0 And Len(TbAddress1.Text) > 0 Then SetMode(11)
 
     End Sub
 
-    Private Sub TbAddress1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub TbAddress1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TbAddress1.MouseUp
         If m_Editstate = 0 And Len(TbAddress1.Text) > 0 Then SetMode(11)
 
     End Sub
 
-    Private Sub TbAddress2_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TbAddress2_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TbAddress2.Enter
         If Len(TbAddress2.Text) = 0 Then gc_Action = True
     End Sub
 
-    Private Sub TbAddress2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TbAddress2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TbAddress2.KeyPress
         e.KeyChar = GetChar(e.KeyChar)
     End Sub
 
-    Private Sub TbAddress3_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TbAddress3_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TbAddress3.Enter
         If Len(TbAddress3.Text) = 0 Then gc_Action = True
     End Sub
 
-    Private Sub TbAddress3_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TbAddress3_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TbAddress3.KeyPress
         e.KeyChar = GetChar(e.KeyChar)
     End Sub
 
@@ -403,7 +419,7 @@ Partial Public Class Supplier
     Private Sub TbCEmail_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TbCEmail.KeyUp
         AddressMode()
     End Sub
-    Private Sub TbCentreRef_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TbCentreRef_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TbCentreRef.KeyUp
     End Sub
     Private Sub TbCMobile_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TbCMobile.KeyPress
 
@@ -503,10 +519,10 @@ Partial Public Class Supplier
     'Supplier tab>
     '>>>>>>>>>>>>>
 
-    Private Sub TbEmail_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TbEmail_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TbEmail.KeyUp
         If m_Editstate = 0 Then SetMode(11)
     End Sub
-    Private Sub TbEmail_Leave(sender As Object, e As EventArgs)
+    Private Sub TbEmail_Leave(sender As Object, e As EventArgs) Handles TbEmail.Leave
         ' GbFormat is shared by the email, mobile and phone checks, and a match in any of them
         ' hides it. An empty box leaves it as it was.
         If IsRegexMatch(TbEmail.Text, 3) = True Then
@@ -519,7 +535,7 @@ Partial Public Class Supplier
         End If
     End Sub
 
-    Private Sub TbMobile_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TbMobile_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TbMobile.KeyPress
 
         If IsNumeric(e.KeyChar) = True Then Exit Sub
 
@@ -531,10 +547,10 @@ Partial Public Class Supplier
 
     End Sub
 
-    Private Sub TbMobile_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TbMobile_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TbMobile.KeyUp
         If m_Editstate = 0 Then SetMode(11)
     End Sub
-    Private Sub TbMobile_Leave(sender As Object, e As EventArgs)
+    Private Sub TbMobile_Leave(sender As Object, e As EventArgs) Handles TbMobile.Leave
         If IsRegexMatch(TbMobile.Text, 2) = True Then
             GbFormat.Visible = False
         Else
@@ -573,7 +589,7 @@ Partial Public Class Supplier
     Private Sub TbNotes_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles TbNotes.Validated
     End Sub
 
-    Private Sub TbPhone_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TbPhone_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TbPhone.KeyPress
 
         If IsNumeric(e.KeyChar) = True Then Exit Sub
 
@@ -599,10 +615,10 @@ Partial Public Class Supplier
     End Sub
 
 
-    Private Sub TbPhone_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TbPhone_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TbPhone.KeyUp
         If m_Editstate = 0 Then SetMode(11)
     End Sub
-    Private Sub TbPhone_Leave(sender As Object, e As EventArgs)
+    Private Sub TbPhone_Leave(sender As Object, e As EventArgs) Handles TbPhone.Leave
         If IsRegexMatch(TbPhone.Text, 1) = True Then
             GbFormat.Visible = False
         Else
@@ -613,7 +629,7 @@ Partial Public Class Supplier
         End If
     End Sub
 
-    Private Sub TbPhone_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TbPhone_TextChanged(sender As Object, e As EventArgs) Handles TbPhone.TextChanged
         If Len(TbPhone.Text) = 0 Then Exit Sub
         ' When IsNumeric2 rejects the text, the whole entry is selected so the next keystroke
         ' replaces it.
@@ -628,11 +644,11 @@ Partial Public Class Supplier
         End If
     End Sub
 
-    Private Sub TbPostcode_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TbPostcode_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TbPostcode.Enter
         If Len(TbPostcode.Text) = 0 Then gc_Action = True
     End Sub
 
-    Private Sub TbPostcode_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TbPostcode_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TbPostcode.KeyPress
         gc_Action = True
 
 
@@ -640,15 +656,15 @@ Partial Public Class Supplier
 
     End Sub
 
-    Private Sub TbPostcode_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TbPostcode_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TbPostcode.KeyUp
         If m_Editstate = 0 Then SetMode(11)
     End Sub
 
-    Private Sub TbWebsite_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TbWebsite_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TbWebsite.KeyUp
         If m_Editstate = 0 Then SetMode(11)
     End Sub
 
-    Private Sub ToolStripMenuItem1_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem1.Click
         LabelPrint()
     End Sub
 
@@ -737,14 +753,14 @@ Partial Public Class Supplier
         HistoryGridFill()
     End Sub
 
-    Private Sub X90ToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub X90ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles X90ToolStripMenuItem.Click
         ' Each label menu item stores its template file name under PrinterFile before calling
         ' LabelPrint. ToolStripMenuItem1 prints with whichever name was stored last.
         My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Alvobex\ServiceAdmin", "PrinterFile", "Address1.lbx")
         LabelPrint()
     End Sub
 
-    Private Sub X90ToolStripMenuItem1_Click(sender As Object, e As EventArgs)
+    Private Sub X90ToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles X90ToolStripMenuItem1.Click
         My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Alvobex\ServiceAdmin", "PrinterFile", "Address2.lbx")
         LabelPrint()
     End Sub

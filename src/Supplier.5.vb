@@ -10,7 +10,7 @@ Partial Public Class Supplier
     Private WithEvents Pd As Printing.PrintDocument
     Property PaperSize As Printing.PaperSize
 
-    Private Sub X100ToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub X100ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles X100ToolStripMenuItem.Click
         My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Alvobex\ServiceAdmin", "PrinterFile", "Address3.lbx")
         LabelPrint()
     End Sub
@@ -64,7 +64,7 @@ Partial Public Class Supplier
         frmPrintPreview.ShowDialog()
     End Sub
 
-    Private Sub Pd_PrintPage(sender As Object, e As Printing.PrintPageEventArgs)        'this handles the printing of the full form onto the page
+    Private Sub Pd_PrintPage(sender As Object, e As Printing.PrintPageEventArgs) Handles Pd.PrintPage        'this handles the printing of the full form onto the page
         Dim Header As ColumnHeader
         Dim grfx As Graphics = e.Graphics
         Dim X As Integer = 0

@@ -57,6 +57,10 @@ Partial Public Class Supplier
 
     Private m_ContactLock As Boolean
 
+    ' Set when Backspace is pressed in TbCAddress1, TbCAddress2, TbCAddress3 or TbCompany, which
+    ' stops AutoCaps for that box.
+    Private CAddress1KeyFlag, CAddress2KeyFlag, CAddress3KeyFlag, CompanyKeyFlag As Boolean
+
     ''' <summary>
     ''' Each adapter below is paired with its own OleDbCommandBuilder and DataTable. The builder
     ''' derives insert, update and delete commands from its adapter's select command. That only
