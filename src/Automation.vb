@@ -1,6 +1,55 @@
 Module Automation
 
     ''' <summary>
+    ''' Sends the open statement to Word: a new document from the statement template chosen in
+    ''' Statement's CmbTemplate, each field GetStatementText answers filled in.
+    ''' </summary>
+    Public Sub PrintStatement()
+        Dim Template As String = gs_StPath & gs_StName
+        If Statement.CmbTemplate.Text = gs_StID2 Then
+            Template = gs_StPath2 & gs_StName2
+        ElseIf Statement.CmbTemplate.Text = gs_StID3 Then
+            Template = gs_StPath3 & gs_StName3
+        End If
+        WordFill(Template, AddressOf GetStatementText, {"InvTitle", "Title", "First", "Last", "Company", "Address1", "Address2", "Address3",
+            "City", "County", "Postcode", "SDate", "Ref", "T90", "T60", "T30", "Current", "Total"})
+    End Sub
+
+    ''' <summary>
+    ''' Sends the open invoice or quote to Word, from the invoice template chosen in Invoice's
+    ''' CmbTemplate, each field GetInvoiceText answers filled in.
+    ''' </summary>
+    Public Sub PrintInvoice()
+        Dim Template As String = gs_InvPath & gs_InvName
+        If Invoice.CmbTemplate.Text = gs_InvID2 Then
+            Template = gs_InvPath2 & gs_InvName2
+        ElseIf Invoice.CmbTemplate.Text = gs_InvID3 Then
+            Template = gs_InvPath3 & gs_InvName3
+        End If
+        WordFill(Template, AddressOf GetInvoiceText, {"InvTitle", "Title", "FirstName", "LastName", "Company", "Address1", "Address2",
+            "Address3", "City", "County", "Postcode", "InvoiceNo", "InvoiceDate", "DueDate", "CustomLabel1", "Custom1", "CustomLabel2",
+            "Custom2", "CustomLabel3", "Custom3", "CustomLabel4", "Custom4", "SubTotal", "Other", "InvTotal", "Payments", "Balance", "Notes"})
+    End Sub
+
+    ''' <summary>
+    ''' Word is started late-bound, as ExcelExport starts Excel. Each name that is a bookmark of the
+    ''' new document gets the text GetText answers for it; Word is then shown with the document.
+    ''' </summary>
+    Private Sub WordFill(Template As String, GetText As Func(Of String, String), Names() As String)
+        Try
+            Dim oWord As Object = CreateObject("Word.Application")
+            Dim oDoc As Object = oWord.Documents.Add(Template)
+            For Each Name As String In Names
+                If oDoc.Bookmarks.Exists(Name) Then oDoc.Bookmarks.Item(Name).Range.Text = GetText(Name)
+            Next
+            oWord.Visible = True
+        Catch ex As Exception
+            WriteLogFile("Error in Automation/WordFill - " & Template, 2, 1)
+            MessageBox.Show(String.Format("Error: {0}", ex.Message))
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Maps a field name to its current text for an invoice or quote. Any name not listed here
     ''' returns an empty string, because lString starts empty and there is no Case Else.
     ''' </summary>

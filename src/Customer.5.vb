@@ -274,6 +274,7 @@ ErrHand:
             strRoutine = "Show Invoice Form"
 
             ' Invoice is the form's default instance, shown as a child of Main.
+            Invoice.Close()
             Invoice.MdiParent = Main
             Invoice.BringToFront()
             Invoice.Show()

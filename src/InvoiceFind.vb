@@ -271,6 +271,7 @@ Public Class InvoiceFind
             gl_InvoiceId = DgvInvoice("InvNo", li_RowIndex).Value
             gl_Parameter = 0
             CurrentStep = "Show Invoice Form"
+            Invoice.Close()
             Invoice.MdiParent = Main
             Invoice.BringToFront()
             Invoice.Show()

@@ -151,6 +151,7 @@ Private Sub OpenInvoiceForm()
             Dim item As Integer = DgvReport.CurrentRow.Index            'Get index for displayed item
             gl_Parameter = 0
             mError = "Show Invoice Form"
+            Invoice.Close()
             Invoice.MdiParent = Main
             Invoice.BringToFront()
             Invoice.Show()                                              'Show Invoice form
