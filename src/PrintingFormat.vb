@@ -7,8 +7,9 @@ Public Class PrintingFormat
     Public FntTitle As New Font("Arial", 14, FontStyle.Bold)
     Public FntTableHeader As New Font("Arial", 10, FontStyle.Bold)
     Public FntTableCell As New Font("Arial", 9, FontStyle.Regular)
-    Public MidCenter As New StringFormat With {.Alignment = StringAlignment.Center, .LineAlignment = StringAlignment.Center}
-    Public MidLeft As New StringFormat With {.Alignment = StringAlignment.Near, .LineAlignment = StringAlignment.Center}
+    ' NoClip: Mono places printed text further out than it measures it, and would cut it off at the cell.
+    Public MidCenter As New StringFormat With {.Alignment = StringAlignment.Center, .LineAlignment = StringAlignment.Center, .FormatFlags = StringFormatFlags.NoClip}
+    Public MidLeft As New StringFormat With {.Alignment = StringAlignment.Near, .LineAlignment = StringAlignment.Center, .FormatFlags = StringFormatFlags.NoClip}
 
     ''' <summary>
     ''' Draws Text wrapped to Width with its top at y and returns the y below it. With MeasureOnly
