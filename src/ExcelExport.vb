@@ -242,13 +242,13 @@ L0:
         GC.WaitForPendingFinalizers()
         ' Release child objects before their parents: sheet, then workbook after Close, then each
         ' application after Quit.
-        System.Runtime.InteropServices.Marshal.FinalReleaseComObject(objWSh)
+        ReleaseObject(objWSh)
         objWBk.Close(False)
-        System.Runtime.InteropServices.Marshal.FinalReleaseComObject(objWBk)
+        ReleaseObject(objWBk)
         xlApp.Quit()
-        System.Runtime.InteropServices.Marshal.FinalReleaseComObject(xlApp)
+        ReleaseObject(xlApp)
         objXLApp.Quit()
-        System.Runtime.InteropServices.Marshal.FinalReleaseComObject(objXLApp)
+        ReleaseObject(objXLApp)
 
         AutohideMsg("Excel file created successfully." & vbCrLf & "You can find it here: " & vbCrLf & eFilePath, 0)
         lblStatus.Text = "Operation complete"

@@ -46,6 +46,15 @@ Public Class Main
         g = CheckVersion()
         If g > 0 Then UpdateTables(g)
         GetVisibleNotes()
+        Try
+            TbFileContent.Text = New Net.WebClient().DownloadString(gs_UBuildSource)
+            If GetUBuildNo() Then
+                CorrectTB()
+                GetUpdate.MdiParent = Me
+                GetUpdate.Show()
+            End If
+        Catch ex As Net.WebException
+        End Try
         TimerRem.Enabled = True
     End Sub
 
