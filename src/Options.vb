@@ -226,6 +226,7 @@ Partial Public Class Options
     End Sub
 
     Private Sub TbClient_Validated(sender As Object, e As EventArgs) Handles TbClient.Validated
+        gs_CFName = TbClient.Text
         SetCFName()
     End Sub
 
@@ -238,7 +239,7 @@ Partial Public Class Options
         ' The path is accepted only if TestField passes for table Staff, field FirstName; SetDBase
         ' runs after either branch.
         If TestField(TbDBase.Text, "Staff", "FirstName") = True Then
-            gs_DBName = TbDBase.Text
+            gs_DBName = System.IO.Path.GetFileName(TbDBase.Text)
             gs_DataPath = Microsoft.VisualBasic.Left(TbDBase.Text, Len(TbDBase.Text) - Len(gs_DBName))
         Else
             Dim s As String = MsgBox("Not a valid Service Admin database - please reselect", MsgBoxStyle.Exclamation, "Selection problem")

@@ -34,6 +34,7 @@ Partial Public Class Options
         Else
             CbHelp.Checked = False
         End If
+        CbLock.Checked = (My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Alvobex\ServiceAdmin", "LockOnMinimize", False) = "True")
         ' Zero selects the taskbar option. Any other number selects the system tray option.
         If My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Alvobex\ServiceAdmin", "Minimize", 0) = 0 Then
             RbMinimize0.Checked = True
