@@ -48,7 +48,7 @@ Partial Public Class Customer
         datarow("Title") = CmbCTitle.Text & ""
         datarow("Contact") = CmbCFirstName.Text & ""
         datarow("LastName") = CmbCLastName.Text & ""
-        datarow("DifferentAddress") = CbDifferentAddress.CheckState
+        datarow("DifferentAddress") = CbDifferentAddress.Checked
         datarow("Address1") = TbCAddress1.Text & ""
         datarow("Address2") = TbCAddress2.Text & ""
         datarow("Address3") = TbCAddress3.Text & ""
@@ -60,7 +60,10 @@ Partial Public Class Customer
         datarow("Email") = TbCEmail.Text & ""
         DTable.Rows.Add(datarow)
         m_DA3.Update(DTable)
+        ' Reload and point at the new contact, the last row.
         AddressDataLoad()
+        m_RowPosition2 = m_DataTable2.Rows.Count - 1
+        m_AddressCount = m_DataTable2.Rows.Count
         AutohideMsg("New address record saved", -1)
     End Sub
     Private Sub AddressShowCurrent()

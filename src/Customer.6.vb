@@ -171,12 +171,12 @@ Partial Public Class Customer
     End Sub
     Private Sub BtnCalendar_Click(sender As Object, e As EventArgs) Handles BtnCalendar.Click
         ' Writes the selected history visit (date and time, title) to the calendar.
+        If DGVHistory.CurrentRow Is Nothing Then Exit Sub
+        Dim iRow As Integer = DGVHistory.CurrentRow.Index
         Try
-            With DGVHistory.CurrentRow
-                Dim StartPoint As Date = CDate(Format(.Cells("VisitDate").Value, "d") & " " & .Cells("VisitTime").Value)
-                Dim Calendar As New ClsCalendar
-                Calendar.UpdateCalendarEvent(StartPoint, .Cells("Title").Value & "")
-            End With
+            Dim StartPoint As Date = CDate(DGVHistory("VisitDate", iRow).Value).ToShortDateString & " " & DGVHistory("VisitTime", iRow).Value
+            Dim Calendar As New ClsCalendar
+            Calendar.UpdateCalendarEvent(StartPoint, DGVHistory("Title", iRow).Value & "")
             AutohideMsg("Visit written to the calendar", 0)
         Catch EX As Exception
             WriteLogFile("Error in Customer/BtnCalendar_Click", 2, 1)
