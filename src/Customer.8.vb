@@ -7,15 +7,6 @@ Partial Public Class Customer
     Private WithEvents Pd As System.Drawing.Printing.PrintDocument
     Public Property PaperSize As PaperSize
 
-    ' The tab page last entered. Mono raises a TabPage's Enter again whenever the focus moves
-    ' between its group boxes; only the first Enter after another page's counts.
-    Private m_EnteredPage As Object
-
-    Private Function PageEntered(ByVal Page As Object) As Boolean
-        PageEntered = Page IsNot m_EnteredPage
-        m_EnteredPage = Page
-    End Function
-
 #Region "Edit code"
     Private Sub TbNotes_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TbNotes.TextChanged
         TbNotes.Tag = True
@@ -148,7 +139,6 @@ Partial Public Class Customer
     End Sub
 
     Private Sub TPAddresses_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TPAddresses.Enter
-        If Not PageEntered(sender) Then Exit Sub
         'Display first address
         lblStatus.Text = "Viewing additional addresses"
         BtnAFirst_Click(sender, e)
@@ -176,7 +166,6 @@ Partial Public Class Customer
     End Sub
 
     Private Sub TPDocuments_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TPDocuments.Enter
-        If Not PageEntered(sender) Then Exit Sub
         Dim lsProgress As String
         Dim lsDocsPath As String
         lsProgress = "1 Initialize TpDocuments_Enter"
@@ -212,7 +201,6 @@ Partial Public Class Customer
     End Sub
 
     Private Sub TPGeneral_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TPGeneral.Enter
-        If Not PageEntered(sender) Then Exit Sub
         lblStatus.Text = "Viewing General information"
         Help.TbParameter.Text = "C1:1"
     End Sub
@@ -227,7 +215,6 @@ Partial Public Class Customer
     End Sub
 
     Private Sub TPHistory_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TPHistory.Enter
-        If Not PageEntered(sender) Then Exit Sub
         'Populate History.
         lblStatus.Text = "Viewing history records"
         ' Entering History always resets printing to one copy.
@@ -237,21 +224,18 @@ Partial Public Class Customer
     End Sub
 
     Private Sub TPInvoices_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TPInvoices.Enter
-        If Not PageEntered(sender) Then Exit Sub
         lblStatus.Text = "Viewing Invoices"
         gs_QIMode = "Invoice"
         InvoiceGridFill()        'Populate invoices.
     End Sub
 
     Private Sub TPQuotes_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TpQuotes.Enter
-        If Not PageEntered(sender) Then Exit Sub
         lblStatus.Text = "Viewing Quotes"
         gs_QIMode = "Quote"
         QuoteGridFill()        'Populate quotes.
     End Sub
 
     Private Sub TPPayments_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TPPayments.Enter
-        If Not PageEntered(sender) Then Exit Sub
         lblStatus.Text = "Viewing payments"
         gs_QIMode = "Invoice"
         PaymentGridFill()     'Populate invoices for payment matching
