@@ -12,6 +12,15 @@ Imports Mono.Data.Sqlite
 Public Module TestSupport
     Public Const KeyName As String = "HKEY_CURRENT_USER\Software\Alvobex\ServiceAdmin"
     Public DataDir As String
+
+    ''' <summary>
+    ''' The program's default form instances (what its code calls Customer, Main …).
+    ''' </summary>
+    Friend ReadOnly Property Forms As Global.ServiceAdmin.My.MyProject.MyForms
+        Get
+            Return Global.ServiceAdmin.My.MyProject.Forms
+        End Get
+    End Property
     Private mReady As Boolean
 
     ''' <summary>
@@ -34,6 +43,15 @@ Public Module TestSupport
         Registry.SetValue(KeyName, "DBNameR", "Reminder.mdb")
         Registry.SetValue(KeyName, "RootFolder", DataDir)
         Registry.SetValue(KeyName, "UserID", "admin")
+        LogIn()
+    End Sub
+
+    ''' <summary>
+    ''' The first touch of the Start module, kept out of Init: Mono runs a module's initialiser
+    ''' when a method that names it is compiled, and it must read the registry written above.
+    ''' </summary>
+    <Runtime.CompilerServices.MethodImpl(Runtime.CompilerServices.MethodImplOptions.NoInlining)>
+    Private Sub LogIn()
         Start.UserRef.UserID = "admin"
         Start.gs_User = "admin"
     End Sub
