@@ -46,6 +46,15 @@ Public Class Main
         g = CheckVersion()
         If g > 0 Then UpdateTables(g)
         GetVisibleNotes()
+        Try
+            TbFileContent.Text = New Net.WebClient().DownloadString(gs_UBuildSource)
+            If GetUBuildNo() Then
+                CorrectTB()
+                GetUpdate.MdiParent = Me
+                GetUpdate.Show()
+            End If
+        Catch ex As Net.WebException
+        End Try
         TimerRem.Enabled = True
     End Sub
 
@@ -235,7 +244,6 @@ Public Class Main
                 Me.Show()
                 WindowState = FormWindowState.Normal
                 NotifyIcon1.Visible = False
-                NotifyIcon1.Icon = Nothing
             End If
         Catch ex As Exception
             MessageBox.Show($"Error: {ex.Message}")
@@ -254,7 +262,6 @@ Public Class Main
                 Me.Show()
                 WindowState = FormWindowState.Normal
                 NotifyIcon1.Visible = False
-                NotifyIcon1.Icon = Nothing
             End If
         Catch ex As Exception
             MessageBox.Show($"Error: {ex.Message}")
