@@ -176,7 +176,7 @@ Public Class InvoiceFind
             .Columns("Phone").Width = 100
             ' CUId stays in the grid, hidden, because the open routines read it from the selected
             ' row.
-            .Columns("CUId").Visible = False
+            .Columns("Cuid").Visible = False
             ' "C" formats Balance as currency in the current culture.
             .Columns("Balance").DefaultCellStyle.Format = "C"
             .Columns("Balance").DefaultCellStyle.Alignment = _

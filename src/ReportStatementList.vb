@@ -19,7 +19,7 @@ Public Class ReportStatementList
         With DgvReport
             .DataSource = Owing
             .Font = New Font("Microsoft San Serif", 9, FontStyle.Regular)
-            .Columns("CuID").Visible = False
+            .Columns("Cuid").Visible = False
             .Columns("LastName").HeaderText = "Last Name"
             .Columns("FirstName").HeaderText = "First Name"
             .Columns("Owed").DefaultCellStyle.Format = "c"

@@ -3,6 +3,9 @@
 -- The declared types are Jet's, so that Mono.Data.Sqlite reads them as the program expects:
 -- TEXT is compared without case as in Jet, BIT is a never-null Yes/No, DATE, CURRENCY (Decimal),
 -- INT; INTEGER PRIMARY KEY is an AutoNumber (COUNTER).
+-- Mono's DataGridView finds a column by its name with case, so the key columns are spelt as the
+-- grids that show them look them up: CustomerFind "Cuid", Customer's history and invoice grids
+-- "CUId", PartFind "StockId"; InvoiceFind reads Customer's as "Cuid" too.
 
 CREATE TABLE [Version] (
     [VersionID] INTEGER PRIMARY KEY AUTOINCREMENT,
@@ -44,7 +47,7 @@ CREATE TABLE [Staff] (
 -- ReportCustomerList hides columns 0-2, 6-14, 16, 18-20 and 22 by position: this order leaves
 -- LastName, Company, Phone, City, Postcode and DateLastContact in view.
 CREATE TABLE [Customer] (
-    [CUId] INTEGER PRIMARY KEY AUTOINCREMENT,
+    [Cuid] INTEGER PRIMARY KEY AUTOINCREMENT,
     [Title] TEXT(10) COLLATE NOCASE,
     [FirstName] TEXT(50) COLLATE NOCASE,
     [LastName] TEXT(50) COLLATE NOCASE,
@@ -90,7 +93,7 @@ CREATE TABLE [Contact] (
 
 CREATE TABLE [Invoice] (
     [InvNo] INTEGER PRIMARY KEY,
-    [CuID] INT,
+    [CUId] INT,
     [DateInv] DATE,
     [DateDue] DATE,
     [GoodsTotal] CURRENCY,
@@ -121,7 +124,7 @@ CREATE TABLE [LineEntry] (
 );
 
 CREATE TABLE [Stock] (
-    [StockID] INTEGER PRIMARY KEY AUTOINCREMENT,
+    [StockId] INTEGER PRIMARY KEY AUTOINCREMENT,
     [PartNo] TEXT(50) COLLATE NOCASE,
     [Description] TEXT(255) COLLATE NOCASE,
     [StockMin] INT,
@@ -134,7 +137,7 @@ CREATE TABLE [Stock] (
 
 -- Date, Status, Venue, Assessor and Disability are read only by ReportDisability.
 CREATE TABLE [History] (
-    [CuID] INT,
+    [CUId] INT,
     [HistoryID] INTEGER PRIMARY KEY AUTOINCREMENT,
     [VisitDate] DATE,
     [VisitTime] TEXT(10) COLLATE NOCASE,
