@@ -54,6 +54,16 @@ Partial Class Customer
     Friend WithEvents BtnCSMS As System.Windows.Forms.Button
     Friend WithEvents TbCEmail As System.Windows.Forms.TextBox
 
+    ' Each tab page holds its groups in one panel: Mono raises a page's Enter again whenever the
+    ' focus moves between two of the page's groups, and the panel between them stops that.
+    Friend WithEvents PnlGeneral As System.Windows.Forms.Panel
+    Friend WithEvents PnlAddresses As System.Windows.Forms.Panel
+    Friend WithEvents PnlHistory As System.Windows.Forms.Panel
+    Friend WithEvents PnlQuotes As System.Windows.Forms.Panel
+    Friend WithEvents PnlInvoices As System.Windows.Forms.Panel
+    Friend WithEvents PnlPayments As System.Windows.Forms.Panel
+    Friend WithEvents PnlDocuments As System.Windows.Forms.Panel
+
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.
     'Do not modify it using the code editor.
@@ -91,6 +101,7 @@ Partial Class Customer
         Me.LblCurrentUser2 = New System.Windows.Forms.Label()
         Me.TabControl1 = New System.Windows.Forms.TabControl()
         Me.TPGeneral = New System.Windows.Forms.TabPage()
+        Me.PnlGeneral = New System.Windows.Forms.Panel()
         Me.GbAddress = New System.Windows.Forms.GroupBox()
         Me.LblAddress1 = New System.Windows.Forms.Label()
         Me.TbAddress1 = New System.Windows.Forms.TextBox()
@@ -129,6 +140,7 @@ Partial Class Customer
         Me.GbNotes = New System.Windows.Forms.GroupBox()
         Me.TbNotes = New System.Windows.Forms.TextBox()
         Me.TPAddresses = New System.Windows.Forms.TabPage()
+        Me.PnlAddresses = New System.Windows.Forms.Panel()
         Me.GbAdditional = New System.Windows.Forms.GroupBox()
         Me.Label26 = New System.Windows.Forms.Label()
         Me.CmbCTitle = New System.Windows.Forms.ComboBox()
@@ -165,6 +177,7 @@ Partial Class Customer
         Me.BtnALast = New System.Windows.Forms.Button()
         Me.LblAddressAdd = New System.Windows.Forms.Label()
         Me.TPHistory = New System.Windows.Forms.TabPage()
+        Me.PnlHistory = New System.Windows.Forms.Panel()
         Me.GbAddRecord = New System.Windows.Forms.GroupBox()
         Me.BtnHistoryNew = New System.Windows.Forms.Button()
         Me.GbPrint = New System.Windows.Forms.GroupBox()
@@ -181,6 +194,7 @@ Partial Class Customer
         Me.LblGridKey = New System.Windows.Forms.Label()
         Me.ListView1 = New System.Windows.Forms.ListView()
         Me.TpQuotes = New System.Windows.Forms.TabPage()
+        Me.PnlQuotes = New System.Windows.Forms.Panel()
         Me.GbQuoteAdd = New System.Windows.Forms.GroupBox()
         Me.BtnQuoteAdd = New System.Windows.Forms.Button()
         Me.GbConvert = New System.Windows.Forms.GroupBox()
@@ -189,6 +203,7 @@ Partial Class Customer
         Me.GbQuotes = New System.Windows.Forms.GroupBox()
         Me.DGVQuote = New System.Windows.Forms.DataGridView()
         Me.TPInvoices = New System.Windows.Forms.TabPage()
+        Me.PnlInvoices = New System.Windows.Forms.Panel()
         Me.GbInvoiceAdd = New System.Windows.Forms.GroupBox()
         Me.BtnInvoiceAdd = New System.Windows.Forms.Button()
         Me.GbStatement = New System.Windows.Forms.GroupBox()
@@ -197,6 +212,7 @@ Partial Class Customer
         Me.GbInvoices = New System.Windows.Forms.GroupBox()
         Me.DGVInvoice = New System.Windows.Forms.DataGridView()
         Me.TPPayments = New System.Windows.Forms.TabPage()
+        Me.PnlPayments = New System.Windows.Forms.Panel()
         Me.GbPayment = New System.Windows.Forms.GroupBox()
         Me.LblPaymentAmount = New System.Windows.Forms.Label()
         Me.TbPayment = New System.Windows.Forms.TextBox()
@@ -215,6 +231,7 @@ Partial Class Customer
         Me.LblPaymentStatus = New System.Windows.Forms.Label()
         Me.LblPink = New System.Windows.Forms.Label()
         Me.TPDocuments = New System.Windows.Forms.TabPage()
+        Me.PnlDocuments = New System.Windows.Forms.Panel()
         Me.GBCreate = New System.Windows.Forms.GroupBox()
         Me.BtnCreateDocFolder = New System.Windows.Forms.Button()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
@@ -249,31 +266,37 @@ Partial Class Customer
         Me.GbAction.SuspendLayout()
         Me.TabControl1.SuspendLayout()
         Me.TPGeneral.SuspendLayout()
+        Me.PnlGeneral.SuspendLayout()
         Me.GbAddress.SuspendLayout()
         Me.GbConnection.SuspendLayout()
         Me.GBContact.SuspendLayout()
         Me.GbFormat.SuspendLayout()
         Me.GbNotes.SuspendLayout()
         Me.TPAddresses.SuspendLayout()
+        Me.PnlAddresses.SuspendLayout()
         Me.GbAdditional.SuspendLayout()
         Me.GbConnections.SuspendLayout()
         Me.GbCAddress.SuspendLayout()
         Me.gbAAction.SuspendLayout()
         Me.GbARecord.SuspendLayout()
         Me.TPHistory.SuspendLayout()
+        Me.PnlHistory.SuspendLayout()
         Me.GbAddRecord.SuspendLayout()
         Me.GbPrint.SuspendLayout()
         Me.GbPrintAll.SuspendLayout()
         Me.GbHistory.SuspendLayout()
         Me.TpQuotes.SuspendLayout()
+        Me.PnlQuotes.SuspendLayout()
         Me.GbQuoteAdd.SuspendLayout()
         Me.GbConvert.SuspendLayout()
         Me.GbQuotes.SuspendLayout()
         Me.TPInvoices.SuspendLayout()
+        Me.PnlInvoices.SuspendLayout()
         Me.GbInvoiceAdd.SuspendLayout()
         Me.GbStatement.SuspendLayout()
         Me.GbInvoices.SuspendLayout()
         Me.TPPayments.SuspendLayout()
+        Me.PnlPayments.SuspendLayout()
         Me.GbPayment.SuspendLayout()
         Me.GbDatePaid.SuspendLayout()
         Me.GbPaymentAdd.SuspendLayout()
@@ -281,6 +304,7 @@ Partial Class Customer
         Me.GbPaymentView.SuspendLayout()
         Me.GbPaymentInvoices.SuspendLayout()
         Me.TPDocuments.SuspendLayout()
+        Me.PnlDocuments.SuspendLayout()
         Me.GBCreate.SuspendLayout()
         Me.GroupBox1.SuspendLayout()
         Me.GBDocs.SuspendLayout()
@@ -525,16 +549,24 @@ Partial Class Customer
         '
         'TPGeneral
         '
-        Me.TPGeneral.Controls.Add(Me.GbAddress)
-        Me.TPGeneral.Controls.Add(Me.GbConnection)
-        Me.TPGeneral.Controls.Add(Me.GBContact)
-        Me.TPGeneral.Controls.Add(Me.CbStop)
-        Me.TPGeneral.Controls.Add(Me.GbFormat)
-        Me.TPGeneral.Controls.Add(Me.GbNotes)
+        Me.TPGeneral.Controls.Add(Me.PnlGeneral)
         Me.TPGeneral.Location = New System.Drawing.Point(4, 22)
         Me.TPGeneral.Name = "TPGeneral"
         Me.TPGeneral.Size = New System.Drawing.Size(766, 370)
         Me.TPGeneral.Text = "General"
+        '
+        'PnlGeneral
+        '
+        Me.PnlGeneral.Controls.Add(Me.GbAddress)
+        Me.PnlGeneral.Controls.Add(Me.GbConnection)
+        Me.PnlGeneral.Controls.Add(Me.GBContact)
+        Me.PnlGeneral.Controls.Add(Me.CbStop)
+        Me.PnlGeneral.Controls.Add(Me.GbFormat)
+        Me.PnlGeneral.Controls.Add(Me.GbNotes)
+        Me.PnlGeneral.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.PnlGeneral.Location = New System.Drawing.Point(0, 0)
+        Me.PnlGeneral.Name = "PnlGeneral"
+        Me.PnlGeneral.Size = New System.Drawing.Size(766, 370)
         '
         'GbAddress
         '
@@ -825,16 +857,24 @@ Partial Class Customer
         '
         'TPAddresses
         '
-        Me.TPAddresses.Controls.Add(Me.GbAdditional)
-        Me.TPAddresses.Controls.Add(Me.GbConnections)
-        Me.TPAddresses.Controls.Add(Me.GbCAddress)
-        Me.TPAddresses.Controls.Add(Me.gbAAction)
-        Me.TPAddresses.Controls.Add(Me.GbARecord)
-        Me.TPAddresses.Controls.Add(Me.LblAddressAdd)
+        Me.TPAddresses.Controls.Add(Me.PnlAddresses)
         Me.TPAddresses.Location = New System.Drawing.Point(4, 22)
         Me.TPAddresses.Name = "TPAddresses"
         Me.TPAddresses.Size = New System.Drawing.Size(766, 370)
         Me.TPAddresses.Text = "Addresses"
+        '
+        'PnlAddresses
+        '
+        Me.PnlAddresses.Controls.Add(Me.GbAdditional)
+        Me.PnlAddresses.Controls.Add(Me.GbConnections)
+        Me.PnlAddresses.Controls.Add(Me.GbCAddress)
+        Me.PnlAddresses.Controls.Add(Me.gbAAction)
+        Me.PnlAddresses.Controls.Add(Me.GbARecord)
+        Me.PnlAddresses.Controls.Add(Me.LblAddressAdd)
+        Me.PnlAddresses.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.PnlAddresses.Location = New System.Drawing.Point(0, 0)
+        Me.PnlAddresses.Name = "PnlAddresses"
+        Me.PnlAddresses.Size = New System.Drawing.Size(766, 370)
         '
         'GbAdditional
         '
@@ -1102,18 +1142,26 @@ Partial Class Customer
         '
         'TPHistory
         '
-        Me.TPHistory.Controls.Add(Me.GbAddRecord)
-        Me.TPHistory.Controls.Add(Me.GbPrint)
-        Me.TPHistory.Controls.Add(Me.GbPrintAll)
-        Me.TPHistory.Controls.Add(Me.BtnCalendar)
-        Me.TPHistory.Controls.Add(Me.GbHistory)
-        Me.TPHistory.Controls.Add(Me.Label20)
-        Me.TPHistory.Controls.Add(Me.LblGridKey)
-        Me.TPHistory.Controls.Add(Me.ListView1)
+        Me.TPHistory.Controls.Add(Me.PnlHistory)
         Me.TPHistory.Location = New System.Drawing.Point(4, 22)
         Me.TPHistory.Name = "TPHistory"
         Me.TPHistory.Size = New System.Drawing.Size(766, 370)
         Me.TPHistory.Text = "History"
+        '
+        'PnlHistory
+        '
+        Me.PnlHistory.Controls.Add(Me.GbAddRecord)
+        Me.PnlHistory.Controls.Add(Me.GbPrint)
+        Me.PnlHistory.Controls.Add(Me.GbPrintAll)
+        Me.PnlHistory.Controls.Add(Me.BtnCalendar)
+        Me.PnlHistory.Controls.Add(Me.GbHistory)
+        Me.PnlHistory.Controls.Add(Me.Label20)
+        Me.PnlHistory.Controls.Add(Me.LblGridKey)
+        Me.PnlHistory.Controls.Add(Me.ListView1)
+        Me.PnlHistory.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.PnlHistory.Location = New System.Drawing.Point(0, 0)
+        Me.PnlHistory.Name = "PnlHistory"
+        Me.PnlHistory.Size = New System.Drawing.Size(766, 370)
         '
         'GbAddRecord
         '
@@ -1229,14 +1277,22 @@ Partial Class Customer
         '
         'TpQuotes
         '
-        Me.TpQuotes.Controls.Add(Me.GbQuoteAdd)
-        Me.TpQuotes.Controls.Add(Me.GbConvert)
-        Me.TpQuotes.Controls.Add(Me.LblCurrentQuote)
-        Me.TpQuotes.Controls.Add(Me.GbQuotes)
+        Me.TpQuotes.Controls.Add(Me.PnlQuotes)
         Me.TpQuotes.Location = New System.Drawing.Point(4, 22)
         Me.TpQuotes.Name = "TpQuotes"
         Me.TpQuotes.Size = New System.Drawing.Size(766, 370)
         Me.TpQuotes.Text = "Quotes"
+        '
+        'PnlQuotes
+        '
+        Me.PnlQuotes.Controls.Add(Me.GbQuoteAdd)
+        Me.PnlQuotes.Controls.Add(Me.GbConvert)
+        Me.PnlQuotes.Controls.Add(Me.LblCurrentQuote)
+        Me.PnlQuotes.Controls.Add(Me.GbQuotes)
+        Me.PnlQuotes.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.PnlQuotes.Location = New System.Drawing.Point(0, 0)
+        Me.PnlQuotes.Name = "PnlQuotes"
+        Me.PnlQuotes.Size = New System.Drawing.Size(766, 370)
         '
         'GbQuoteAdd
         '
@@ -1293,14 +1349,22 @@ Partial Class Customer
         '
         'TPInvoices
         '
-        Me.TPInvoices.Controls.Add(Me.GbInvoiceAdd)
-        Me.TPInvoices.Controls.Add(Me.GbStatement)
-        Me.TPInvoices.Controls.Add(Me.LblCurrentInvoice)
-        Me.TPInvoices.Controls.Add(Me.GbInvoices)
+        Me.TPInvoices.Controls.Add(Me.PnlInvoices)
         Me.TPInvoices.Location = New System.Drawing.Point(4, 22)
         Me.TPInvoices.Name = "TPInvoices"
         Me.TPInvoices.Size = New System.Drawing.Size(766, 370)
         Me.TPInvoices.Text = "Invoices"
+        '
+        'PnlInvoices
+        '
+        Me.PnlInvoices.Controls.Add(Me.GbInvoiceAdd)
+        Me.PnlInvoices.Controls.Add(Me.GbStatement)
+        Me.PnlInvoices.Controls.Add(Me.LblCurrentInvoice)
+        Me.PnlInvoices.Controls.Add(Me.GbInvoices)
+        Me.PnlInvoices.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.PnlInvoices.Location = New System.Drawing.Point(0, 0)
+        Me.PnlInvoices.Name = "PnlInvoices"
+        Me.PnlInvoices.Size = New System.Drawing.Size(766, 370)
         '
         'GbInvoiceAdd
         '
@@ -1357,18 +1421,26 @@ Partial Class Customer
         '
         'TPPayments
         '
-        Me.TPPayments.Controls.Add(Me.GbPayment)
-        Me.TPPayments.Controls.Add(Me.GbDatePaid)
-        Me.TPPayments.Controls.Add(Me.GbPaymentAdd)
-        Me.TPPayments.Controls.Add(Me.GbFilter)
-        Me.TPPayments.Controls.Add(Me.GbPaymentView)
-        Me.TPPayments.Controls.Add(Me.GbPaymentInvoices)
-        Me.TPPayments.Controls.Add(Me.LblPaymentStatus)
-        Me.TPPayments.Controls.Add(Me.LblPink)
+        Me.TPPayments.Controls.Add(Me.PnlPayments)
         Me.TPPayments.Location = New System.Drawing.Point(4, 22)
         Me.TPPayments.Name = "TPPayments"
         Me.TPPayments.Size = New System.Drawing.Size(766, 370)
         Me.TPPayments.Text = "Payments"
+        '
+        'PnlPayments
+        '
+        Me.PnlPayments.Controls.Add(Me.GbPayment)
+        Me.PnlPayments.Controls.Add(Me.GbDatePaid)
+        Me.PnlPayments.Controls.Add(Me.GbPaymentAdd)
+        Me.PnlPayments.Controls.Add(Me.GbFilter)
+        Me.PnlPayments.Controls.Add(Me.GbPaymentView)
+        Me.PnlPayments.Controls.Add(Me.GbPaymentInvoices)
+        Me.PnlPayments.Controls.Add(Me.LblPaymentStatus)
+        Me.PnlPayments.Controls.Add(Me.LblPink)
+        Me.PnlPayments.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.PnlPayments.Location = New System.Drawing.Point(0, 0)
+        Me.PnlPayments.Name = "PnlPayments"
+        Me.PnlPayments.Size = New System.Drawing.Size(766, 370)
         '
         'GbPayment
         '
@@ -1500,17 +1572,25 @@ Partial Class Customer
         '
         'TPDocuments
         '
-        Me.TPDocuments.Controls.Add(Me.GBCreate)
-        Me.TPDocuments.Controls.Add(Me.GroupBox1)
-        Me.TPDocuments.Controls.Add(Me.GBDocs)
-        Me.TPDocuments.Controls.Add(Me.LblFilesFound)
-        Me.TPDocuments.Controls.Add(Me.GBImport)
-        Me.TPDocuments.Controls.Add(Me.GBDocDelete)
-        Me.TPDocuments.Controls.Add(Me.Label8)
+        Me.TPDocuments.Controls.Add(Me.PnlDocuments)
         Me.TPDocuments.Location = New System.Drawing.Point(4, 22)
         Me.TPDocuments.Name = "TPDocuments"
         Me.TPDocuments.Size = New System.Drawing.Size(766, 370)
         Me.TPDocuments.Text = "Documents"
+        '
+        'PnlDocuments
+        '
+        Me.PnlDocuments.Controls.Add(Me.GBCreate)
+        Me.PnlDocuments.Controls.Add(Me.GroupBox1)
+        Me.PnlDocuments.Controls.Add(Me.GBDocs)
+        Me.PnlDocuments.Controls.Add(Me.LblFilesFound)
+        Me.PnlDocuments.Controls.Add(Me.GBImport)
+        Me.PnlDocuments.Controls.Add(Me.GBDocDelete)
+        Me.PnlDocuments.Controls.Add(Me.Label8)
+        Me.PnlDocuments.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.PnlDocuments.Location = New System.Drawing.Point(0, 0)
+        Me.PnlDocuments.Name = "PnlDocuments"
+        Me.PnlDocuments.Size = New System.Drawing.Size(766, 370)
         '
         'GBCreate
         '
@@ -1694,6 +1774,8 @@ Partial Class Customer
         Me.TabControl1.ResumeLayout(False)
         Me.TPGeneral.ResumeLayout(False)
         Me.TPGeneral.PerformLayout()
+        Me.PnlGeneral.ResumeLayout(False)
+        Me.PnlGeneral.PerformLayout()
         Me.GbAddress.ResumeLayout(False)
         Me.GbAddress.PerformLayout()
         Me.GbConnection.ResumeLayout(False)
@@ -1706,6 +1788,8 @@ Partial Class Customer
         Me.GbNotes.PerformLayout()
         Me.TPAddresses.ResumeLayout(False)
         Me.TPAddresses.PerformLayout()
+        Me.PnlAddresses.ResumeLayout(False)
+        Me.PnlAddresses.PerformLayout()
         Me.GbAdditional.ResumeLayout(False)
         Me.GbAdditional.PerformLayout()
         Me.GbConnections.ResumeLayout(False)
@@ -1716,6 +1800,8 @@ Partial Class Customer
         Me.GbARecord.ResumeLayout(False)
         Me.TPHistory.ResumeLayout(False)
         Me.TPHistory.PerformLayout()
+        Me.PnlHistory.ResumeLayout(False)
+        Me.PnlHistory.PerformLayout()
         Me.GbAddRecord.ResumeLayout(False)
         Me.GbPrint.ResumeLayout(False)
         Me.GbPrint.PerformLayout()
@@ -1724,18 +1810,24 @@ Partial Class Customer
         CType(Me.DGVHistory, System.ComponentModel.ISupportInitialize).EndInit()
         Me.TpQuotes.ResumeLayout(False)
         Me.TpQuotes.PerformLayout()
+        Me.PnlQuotes.ResumeLayout(False)
+        Me.PnlQuotes.PerformLayout()
         Me.GbQuoteAdd.ResumeLayout(False)
         Me.GbConvert.ResumeLayout(False)
         Me.GbQuotes.ResumeLayout(False)
         CType(Me.DGVQuote, System.ComponentModel.ISupportInitialize).EndInit()
         Me.TPInvoices.ResumeLayout(False)
         Me.TPInvoices.PerformLayout()
+        Me.PnlInvoices.ResumeLayout(False)
+        Me.PnlInvoices.PerformLayout()
         Me.GbInvoiceAdd.ResumeLayout(False)
         Me.GbStatement.ResumeLayout(False)
         Me.GbInvoices.ResumeLayout(False)
         CType(Me.DGVInvoice, System.ComponentModel.ISupportInitialize).EndInit()
         Me.TPPayments.ResumeLayout(False)
         Me.TPPayments.PerformLayout()
+        Me.PnlPayments.ResumeLayout(False)
+        Me.PnlPayments.PerformLayout()
         Me.GbPayment.ResumeLayout(False)
         Me.GbPayment.PerformLayout()
         Me.GbDatePaid.ResumeLayout(False)
@@ -1749,6 +1841,8 @@ Partial Class Customer
         CType(Me.DGVPayment, System.ComponentModel.ISupportInitialize).EndInit()
         Me.TPDocuments.ResumeLayout(False)
         Me.TPDocuments.PerformLayout()
+        Me.PnlDocuments.ResumeLayout(False)
+        Me.PnlDocuments.PerformLayout()
         Me.GBCreate.ResumeLayout(False)
         Me.GroupBox1.ResumeLayout(False)
         Me.GroupBox1.PerformLayout()
