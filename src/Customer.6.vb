@@ -359,6 +359,7 @@ Partial Public Class Customer
     Private Sub BtnHistoryNew_Click(sender As Object, e As EventArgs) Handles BtnHistoryNew.Click
         ' History reads its mode from this text box, so it must be set before Show.
         History.TbParameter1.Text = 1
+        History.Opener = Me
         History.MdiParent = Main
         History.Show()
     End Sub

@@ -223,7 +223,8 @@ Partial Public Class Customer
         Next
     End Sub
 
-    Private Sub DGVHistory_RowHeaderMouseClick(ByVal sender As System.Object, e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DGVHistory.RowHeaderMouseClick
+    ' The cell mouse events are joined too, as Mono's grid raises no row-header mouse events.
+    Private Sub DGVHistory_RowHeaderMouseClick(ByVal sender As System.Object, e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DGVHistory.RowHeaderMouseClick, DGVHistory.CellMouseClick
         Dim lnRowIndex As Integer
         lnRowIndex = DGVHistory.CurrentRow.Index
         ' The id is stored on a single click. A double-click raises this click first, so the
@@ -231,8 +232,9 @@ Partial Public Class Customer
         gl_HistoryID = CInt(DGVHistory.Item("HistoryId", lnRowIndex).Value)
     End Sub
 
-    Private Sub DGVHistory_RowHeaderMouseDoubleClick(ByVal sender As System.Object, e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DGVHistory.RowHeaderMouseDoubleClick
+    Private Sub DGVHistory_RowHeaderMouseDoubleClick(ByVal sender As System.Object, e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DGVHistory.RowHeaderMouseDoubleClick, DGVHistory.CellMouseDoubleClick
         History.TbParameter1.Text = 0
+        History.Opener = Me
         History.MdiParent = Main
         History.Show()
     End Sub

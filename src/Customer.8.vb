@@ -448,7 +448,7 @@ Partial Public Class Customer
             r.Height = h
             ' If we don't do this, HeaderText and text with zero
             ' Width will be painted on the paper!!! 
-            If r.Width > 0 Then g.DrawString(ch.Text, f, b, r)
+            If r.Width > 0 Then g.DrawString(ch.Text, f, b, r, pf.MidLeft)
 
             ' Increment spacer with column width to move
             ' Onto the next column
@@ -494,7 +494,7 @@ Partial Public Class Customer
                 r.X = xi(d)
                 r.Width = si2(d)
                 r.Height = h
-                If r.Width > 0 Then g.DrawString(si.Text, f, b, r)
+                If r.Width > 0 Then g.DrawString(si.Text, f, b, r, pf.MidLeft)
 
                 ' Increment the value of the loop
                 d += 1

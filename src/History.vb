@@ -7,11 +7,10 @@ Imports System.Data.OleDb
 ''' </summary>
 Public Class History
 
-    ' The form whose button opened this one: the active child of Main when Show is called.
-    Private m_Opener As Object
+    ' The Customer or Supplier form that opens this one sets itself here before Show.
+    Friend Opener As Object
 
     Private Sub History_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        m_Opener = Main.ActiveMdiChild
         FillCombo("SELECT DISTINCT [Type] FROM History ORDER BY [Type]", "Type", CmbType, True)
         MtbTime.Text = Format(Now, "HH:mm")
         If TbParameter1.Text = "0" Then HistoryDataLoad()
@@ -49,12 +48,12 @@ Public Class History
         DA.Fill(DTable)
         If DTable.Rows.Count = 0 Then DTable.Rows.Add(DTable.NewRow)
         With DTable.Rows(0)
-            If TypeOf m_Opener Is Supplier Then
+            If TypeOf Opener Is Supplier Then
                 .Item("SuID") = gl_SUId
-                .Item("LastName") = CType(m_Opener, Supplier).CmbLastName.Text
+                .Item("LastName") = CType(Opener, Supplier).CmbLastName.Text
             Else
                 .Item("CuID") = gl_CUId
-                .Item("LastName") = CType(m_Opener, Customer).CmbLastName.Text
+                .Item("LastName") = CType(Opener, Customer).CmbLastName.Text
             End If
             .Item("VisitDate") = DtpVisitDate.Value.Date
             .Item("VisitTime") = MtbTime.Text
@@ -66,7 +65,7 @@ Public Class History
             .Item("DateUpdated") = Now
         End With
         DA.Update(DTable)
-        m_Opener.HistoryGridFill()
+        Opener.HistoryGridFill()
         AutohideMsg("History record saved", -1)
         Me.Close()
     End Sub

@@ -600,6 +600,7 @@ Partial Public Class Supplier
 
     Private Sub BtnHistoryNew_Click(sender As Object, e As EventArgs) Handles BtnHistoryNew.Click
         History.TbParameter1.Text = 1
+        History.Opener = Me
         History.MdiParent = Main
         History.Show()
     End Sub

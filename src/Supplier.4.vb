@@ -303,6 +303,7 @@ Partial Public Class Supplier
         ' This is the same 0 value that CmbTitle_Enter on this form treats as viewing state. It is
         ' set before Show.
         History.TbParameter1.Text = 0
+        History.Opener = Me
         History.MdiParent = Main
         History.Show()
     End Sub

@@ -5,7 +5,7 @@
 -- INT; INTEGER PRIMARY KEY is an AutoNumber (COUNTER).
 -- Mono's DataGridView finds a column by its name with case, so the key columns are spelt as the
 -- grids that show them look them up: CustomerFind "Cuid", Customer's history and invoice grids
--- "CUId", PartFind "StockId"; InvoiceFind reads Customer's as "Cuid" too.
+-- "CUId" and "HistoryId", PartFind "StockId"; InvoiceFind reads Customer's as "Cuid" too.
 
 CREATE TABLE [Version] (
     [VersionID] INTEGER PRIMARY KEY AUTOINCREMENT,
@@ -138,7 +138,7 @@ CREATE TABLE [Stock] (
 -- Date, Status, Venue, Assessor and Disability are read only by ReportDisability.
 CREATE TABLE [History] (
     [CUId] INT,
-    [HistoryID] INTEGER PRIMARY KEY AUTOINCREMENT,
+    [HistoryId] INTEGER PRIMARY KEY AUTOINCREMENT,
     [VisitDate] DATE,
     [VisitTime] TEXT(10) COLLATE NOCASE,
     [Type] TEXT(50) COLLATE NOCASE,
