@@ -129,20 +129,21 @@ Public Class Duplicate
                     If Lastname = Lastname2 Then
                         If Firstname = Firstname2 Then
                             ShowMatch(m_RowPosition)
-                            ' stop looping after the first match
-                            Exit For
+                            ' stop at the first match, which stays shown even when it is the last pair
+                            Exit Sub
                         End If
                     End If
                 Next
 
 
-                ' Once the scan position reaches the last pair (index Rows.Count - 2), the form
-                ' shows a message and closes.
+                ' With no match up to the last pair (index Rows.Count - 2), the form shows a
+                ' message and closes.
                 If m_RowPosition >= m_DataTable.Rows.Count - 2 Then
                     ' at end of table
                     m_RowPosition = m_DataTable.Rows.Count
                     AutohideMsg("No more matches!", 0)
-                    Me.Close()
+                    ' Closed once Load has finished: Mono fails on a form closed inside its Load.
+                    BeginInvoke(New MethodInvoker(AddressOf Close))
                 End If
 
             Else

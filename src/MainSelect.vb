@@ -12,8 +12,4 @@ Public Class MainSelect
         ' Set after Show, because MainSelect1_Load sets the strip's Left when it first loads.
         MainSelect1.Location = Target.PointToScreen(New Point(Target.Width, 0))
     End Sub
-
-    Private Sub MainSelect_MouseMove(sender As Object, e As MouseEventArgs) Handles Me.MouseMove
-        MainSelect1.Hide()
-    End Sub
 End Class

@@ -20,10 +20,11 @@ Public Class MainSelect1
 
     ''' <summary>
     ''' The buttons cover all but a 6-pixel top and bottom margin and 5 pixels on the right, so this
-    ''' fires only when the pointer reaches that margin on its way out.
+    ''' fires only when the pointer reaches that margin on its way out. Mono also raises it when the
+    ''' pointer enters a button from outside the strip, hence the test for a button under the point.
     ''' </summary>
     Private Sub MainSelect1_MouseMove(sender As Object, e As MouseEventArgs) Handles Me.MouseMove
-        Me.Hide()
+        If GetChildAtPoint(e.Location) Is Nothing Then Me.Hide()
     End Sub
 
     ''' <summary>
@@ -113,10 +114,6 @@ Public Class MainSelect1
         End Select
     End Sub
 
-    Private Sub Button1_MouseMove(sender As Object, e As MouseEventArgs) Handles Button1.MouseMove
-        Me.Show()
-    End Sub
-
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         Call CloseForms()
         Select Case TbParameter1.Text
@@ -165,10 +162,6 @@ Public Class MainSelect1
             Case Else
                 ToolTip1.SetToolTip(Button2, "")
         End Select
-    End Sub
-
-    Private Sub Button2_MouseMove(sender As Object, e As MouseEventArgs) Handles Button2.MouseMove
-        Me.Show()
     End Sub
 
     Private Sub Button2_MouseHover(sender As Object, e As EventArgs)
@@ -230,10 +223,6 @@ Public Class MainSelect1
 
     Private Sub Button3_MouseHover(sender As Object, e As EventArgs)
         ToolTip1.SetToolTip(Button3, "Lock the program")
-    End Sub
-
-    Private Sub Button3_MouseMove(sender As Object, e As MouseEventArgs) Handles Button3.MouseMove
-        Me.Show()
     End Sub
 
     ''' <summary>

@@ -233,9 +233,8 @@ Public Class RemPopUp
     End Sub
 
     Private Sub cbSnooze_TextChanged(sender As Object, e As EventArgs) Handles cbSnooze.TextChanged
-        Call Snooze()
-        Manager.FillReminders()
-        Me.Close()
+        ' Snooze closes this form, so it runs only once the combo box has finished its change.
+        BeginInvoke(New MethodInvoker(AddressOf Snooze))
     End Sub
 
     Private Sub PictureBox1_Click(sender As Object, e As EventArgs) Handles PictureBox1.Click

@@ -194,6 +194,7 @@ Partial Class Reminder
         Me.MaximizeBox = False
         Me.Text = "Splat!"
         Me.Name = "Reminder"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

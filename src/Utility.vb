@@ -5,7 +5,7 @@ Imports System.Data.OleDb
 
 ''' <summary>
 ''' Data access for the Notes and Reminder tables. DeleteDone and DeleteRow replace m_DA2, so
-''' AddNoteRecord fills and updates through whichever query the field holds at that time.
+''' AddNoteRecord sets it back to the Notes query before it fills and updates through it.
 ''' </summary>
 Module Utility
     Private cmdGetIdentity As OleDbCommand
@@ -27,6 +27,7 @@ Module Utility
 
         cmdInsert.Connection = gc_CN
 
+        m_DA2 = New OleDbDataAdapter("Select * from Notes", gc_RN)
         m_DA2.InsertCommand = cmdInsert
 
         Dim dt2 As New DataTable
