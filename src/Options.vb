@@ -225,7 +225,8 @@ Partial Public Class Options
         End If
     End Sub
 
-    Private Sub TbClient_Validated(sender As Object, e As EventArgs)
+    Private Sub TbClient_Validated(sender As Object, e As EventArgs) Handles TbClient.Validated
+        gs_CFName = TbClient.Text
         SetCFName()
     End Sub
 
@@ -238,7 +239,7 @@ Partial Public Class Options
         ' The path is accepted only if TestField passes for table Staff, field FirstName; SetDBase
         ' runs after either branch.
         If TestField(TbDBase.Text, "Staff", "FirstName") = True Then
-            gs_DBName = TbDBase.Text
+            gs_DBName = System.IO.Path.GetFileName(TbDBase.Text)
             gs_DataPath = Microsoft.VisualBasic.Left(TbDBase.Text, Len(TbDBase.Text) - Len(gs_DBName))
         Else
             Dim s As String = MsgBox("Not a valid Service Admin database - please reselect", MsgBoxStyle.Exclamation, "Selection problem")
@@ -246,13 +247,13 @@ Partial Public Class Options
         SetDBase()
     End Sub
 
-    Private Sub TbInvoiceID_Leave(sender As Object, e As EventArgs)
+    Private Sub TbInvoiceID_Leave(sender As Object, e As EventArgs) Handles TbInvoiceID.Leave
         ' The global is updated along with the registry so the new prefix applies in this session
         ' without reloading settings.
         gs_InvID = TbInvoiceID.Text
         My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Alvobex\ServiceAdmin", "InvID", TbInvoiceID.Text)
     End Sub
-    Private Sub TbInvoiceID2_Leave(sender As Object, e As EventArgs)
+    Private Sub TbInvoiceID2_Leave(sender As Object, e As EventArgs) Handles TbInvoiceID2.Leave
         gs_InvID2 = TbInvoiceID2.Text
         My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Alvobex\ServiceAdmin", "InvID2", TbInvoiceID2.Text)
     End Sub
