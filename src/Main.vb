@@ -275,7 +275,7 @@ Public Class Main
     Private Sub TimerRem_Tick(sender As Object, e As EventArgs) Handles TimerRem.Tick
         On Error Resume Next
 
-        Dim td As String = Date.Today
+        Dim td As Date = Date.Today
         Dim nt = DateAndTime.Now.ToShortTimeString
         ' The current hour and minute come from the first two and last two characters of the short
         ' time string.
@@ -295,15 +295,15 @@ Public Class Main
             If dtR.Rows.Count > 0 Then
                 Dim i As Integer
                 For i = 0 To dtR.Rows.Count - 1
-                    ' All comparisons below are text comparisons. RDate and RTime need the same
-                    ' layout and width as the values they are compared with. For example, RTime
-                    ' "0930" gives rh "09" and rm "30".
+                    ' The dates compare as dates; the hours and minutes compare as text, so RTime
+                    ' needs the same width as the short time. For example, RTime "0930" gives rh
+                    ' "09" and rm "30".
                     Dim rd = Strings.Left(dtR.Rows(i).Item("RDate"), 10)
                     Dim rh = Strings.Left(dtR.Rows(i).Item("RTime"), 2)
                     Dim rm = Strings.Right(dtR.Rows(i).Item("RTime"), 2)
                     If td >= rd Then
                         If td > rd Or ch >= rh Then
-                            If ch > rh Or cm >= rm Then
+                            If td > rd Or ch > rh Or cm >= rm Then
                                 ' Rows are ordered by RDate, and the first due row wins, so at
                                 ' most one popup appears per tick. Nothing here sets Done, so the
                                 ' same reminder is found again every 5 s until Done is set.
