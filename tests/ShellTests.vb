@@ -30,6 +30,7 @@ Public Class ShellTests
         Next
         For Each V In SavedValues : Key.SetValue(V.Key, V.Value) : Next
         For Each G In SavedGlobals : G.Key.SetValue(Nothing, G.Value) : Next
+        Forms.Main.Hide()
     End Sub
 
     ''' <summary>
@@ -287,6 +288,7 @@ Public Class ShellTests
             Run("SA.mdb", "INSERT INTO Customer ([FirstName], [LastName], [Address1]) VALUES (?, ?, ?)", "Ann", "Zzzdupe", Address)
         Next
         Forms.Main.FindDuplicatesToolStripMenuItem.PerformClick()
+        Application.DoEvents()
         Dim D = Forms.Duplicate
         Assert.True(D.Visible)
         Assert.Equal({"Zzzdupe", "Zzzdupe"}, {D.TbLastName.Text, D.TbLastName2.Text})
