@@ -144,6 +144,7 @@ Public Class ShellTests
     <Fact>
     Public Sub The_timer_pops_up_only_Splats_whose_day_and_time_have_come()
         gs_User = "duetest"
+        Forms.RemPopUp.Close()
         AddSplat("Shell tomorrow", "admin", Today.AddDays(1), "00:00", "duetest")
         AddSplat("Shell tonight", "admin", Today, "23:59", "duetest")
         Handler(Forms.Main, "TimerRem_Tick")
