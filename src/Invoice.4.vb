@@ -65,6 +65,7 @@ Partial Public Class Invoice
         m_DA = New OleDbDataAdapter("SELECT * FROM [LineEntry] WHERE [InvNo] = ? ORDER BY [LineNo]", gs_Connection)
         m_DA.SelectCommand.Parameters.AddWithValue("@InvNo", gl_InvoiceId)
         m_CB = New OleDbCommandBuilder(m_DA)
+        AddHandler m_DA.RowUpdated, AddressOf LineRowUpdated
         m_DS = New DataSet
         m_DA.Fill(m_DS, "LineEntry")
         m_Tables = m_DS.Tables
@@ -118,6 +119,19 @@ Partial Public Class Invoice
             m_HandlerAdded = True
         End If
         TbBalance_TextChanged(TbBalance, EventArgs.Empty)
+    End Sub
+
+    ''' <summary>
+    ''' A new line gets its LineID in the database only; the builder's later UPDATE and DELETE of
+    ''' the line need it in the row too (as Utility's HandleRowUpdated does for a note).
+    ''' </summary>
+    Private Sub LineRowUpdated(sender As Object, e As OleDbRowUpdatedEventArgs)
+        If e.Status = UpdateStatus.Continue AndAlso e.StatementType = StatementType.Insert Then
+            Using Cmd As New OleDbCommand("SELECT @@IDENTITY", e.Command.Connection)
+                e.Row("LineID") = CInt(Cmd.ExecuteScalar())
+            End Using
+            e.Row.AcceptChanges()
+        End If
     End Sub
 
     ''' <summary>
