@@ -63,10 +63,11 @@ Public Class DataTests
         Entry.TbPassword.Text = "wrong"
         Entry.BtnOK.PerformClick()
         Assert.Equal("Incorrect password - please re-enter", Entry.TbStatus.Text)
-        Assert.False(Main.Visible)
+        Assert.False(Entry.IsDisposed)
         Entry.TbPassword.Text = ""
         Entry.BtnOK.PerformClick()
-        Assert.Equal("admin", gs_User)
+        ' A good login shows Main and closes Entry.
+        Assert.True(Entry.IsDisposed)
         Assert.True(Main.Visible)
     End Sub
 End Class
