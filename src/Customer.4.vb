@@ -274,7 +274,12 @@ Partial Public Class Customer
         ' Openers set TbParameter1 before Show: "1" adds a new customer, "0" shows gl_CUId.
         CombosFill()
         GetTooltips()
-        If TbParameter1.Text = 1 Then
+        ' Mono rebinds a grid when its handle is made, dropping the styling its tab's Enter gave it
+        ' on the first visit, so the grids get their handles now.
+        For Each Grid As DataGridView In {DGVHistory, DGVInvoice, DGVQuote, DGVPayment, DGVDocs}
+            Dim Made As IntPtr = Grid.Handle
+        Next
+        If TbParameter1.Text = "1" Then
             SetMode(1)
         Else
             CustomerDataLoad()
