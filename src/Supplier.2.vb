@@ -258,6 +258,7 @@ Partial Public Class Supplier
                 .Rows(0).Item("Email") = TbEmail.Text & ""
                 .Rows(0).Item("Website") = TbWebsite.Text & ""
                 .Rows(0).Item("SNotes") = TbNotes.Text & ""
+                If IsDate(DtpLastContact.Value) Then .Rows(0).Item("DateLastContact") = Convert.ToDateTime(Strings.Left(DtpLastContact.Value, 10))
             End With
         End If
 
@@ -572,8 +573,6 @@ Partial Public Class Supplier
             End If
             If Len(Trim(TbAddress2.Text)) > 0 Then
                 LblAddress = LblAddress & vbNewLine & TbAddress2.Text
-            Else
-                LblAddress = TbAddress1.Text
             End If
 
             If Len(Trim(TbAddress3.Text)) > 0 Then

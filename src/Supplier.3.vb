@@ -231,6 +231,7 @@ Partial Public Class Supplier
         ' The command builder derives the UPDATE from this SELECT, so the returned columns must
         ' include the Contact primary key.
         m_CB3 = New OleDb.OleDbCommandBuilder(m_DA3)
+        m_DataTable3 = New DataTable
         m_DA3.Fill(m_DataTable3)
         ' Screen values are copied only when editing a person with CurrentTab 2. In any other case
         ' no edits are written from here.
@@ -455,12 +456,12 @@ Partial Public Class Supplier
         Select Case m_Editstate
             Case 0                  'no changes taking place
             Case 1                  'adding supplier
-                If MsgBox("Update Supplier record before closing?", vbYesNo, "Question") = vbYes Then
-                    SupplierUpdate(TabControl1.TabIndex)
+                If MsgBox("Save Supplier record before closing?", vbYesNo, "Question") = vbYes Then
+                    SupplierSave()
                 End If
             Case 2                  'adding address
-                If MsgBox("Update Person record before closing?", vbYesNo, "Question") = vbYes Then
-                    AddressUpdate(TabControl1.TabIndex)
+                If MsgBox("Save Person record before closing?", vbYesNo, "Question") = vbYes Then
+                    AddressSaveNew()
                 End If
             Case 3                  'viewing/edit address record
             Case 4                  'Adding new Job
@@ -468,12 +469,12 @@ Partial Public Class Supplier
             Case 6                  'Adding new note
 
             Case 11                 'Editing current record
-                If MsgBox("Save Supplier record before closing?", vbYesNo, "Question") = vbYes Then
-                    SupplierSave()              'save Supplier details (from CU form as copy)
+                If MsgBox("Update Supplier record before closing?", vbYesNo, "Question") = vbYes Then
+                    SupplierUpdate(TabControl1.SelectedIndex + 1)
                 End If
             Case 12                 'Editing current address record
-                If MsgBox("Save Person record before closing?", vbYesNo, "Question") = vbYes Then
-                    AddressSaveNew()
+                If MsgBox("Update Person record before closing?", vbYesNo, "Question") = vbYes Then
+                    AddressUpdate(TabControl1.SelectedIndex + 1)
                 End If
             Case 13                 'edit address record
         End Select

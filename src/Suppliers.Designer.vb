@@ -797,11 +797,11 @@ Partial Class Supplier
         Me.CmbCCity.Size = New System.Drawing.Size(200, 21)
         Me.CmbCCity.TabIndex = 7
         'Label25
-        Me.Label25.Location = New System.Drawing.Point(10, 122)
+        Me.Label25.Location = New System.Drawing.Point(10, 116)
         Me.Label25.Name = "Label25"
-        Me.Label25.Size = New System.Drawing.Size(75, 18)
+        Me.Label25.Size = New System.Drawing.Size(75, 30)
         Me.Label25.TabIndex = 8
-        Me.Label25.Text = "County/Postcode"
+        Me.Label25.Text = "County / Postcode"
         'CmbCCounty
         Me.CmbCCounty.Location = New System.Drawing.Point(90, 119)
         Me.CmbCCounty.Name = "CmbCCounty"
