@@ -20,6 +20,9 @@ Partial Public Class Supplier
     ''' The callers set TbParameter1 before Show: 1 opens a new Supplier, 0 shows the Supplier gl_SUId.
     ''' </summary>
     Private Sub Supplier_Load(sender As Object, e As EventArgs) Handles Me.Load
+        ' Mono makes a grid's automatic columns again when its handle is made, which would drop the
+        ' styling its tab's Enter gives them; the handles are made here, before any fill.
+        Dim GridHandles() As IntPtr = {DGVHistory.Handle, DGVDocs.Handle}
         CombosFill()
         GetTooltips()
         If TbParameter1.Text = 1 Then

@@ -3,15 +3,6 @@ Partial Public Class Supplier
 
     'Data Entry and display controls
 
-    ' The tab page last entered. Mono raises a TabPage's Enter again whenever the focus moves
-    ' between its group boxes; only the first Enter after another page's counts.
-    Private m_EnteredPage As Object
-
-    Private Function PageEntered(ByVal Page As Object) As Boolean
-        PageEntered = Page IsNot m_EnteredPage
-        m_EnteredPage = Page
-    End Function
-
     Private Sub CmbCounty_MouseUp(sender As Object, e As MouseEventArgs) Handles CmbCounty.MouseUp
         ' gc_Action is True when the caret sits at the very start of the text and False otherwise.
         ' The Enter handlers also set it True for an empty box.
@@ -678,7 +669,6 @@ Partial Public Class Supplier
     End Sub
 
     Private Sub TPAddresses_Enter(sender As Object, e As EventArgs) Handles TPAddresses.Enter
-        If Not PageEntered(sender) Then Exit Sub
         lblStatus.Text = "Viewing additional addresses"
         ' Entering the tab always shows the first address record, by calling the button handler
         ' directly.
@@ -713,7 +703,6 @@ Partial Public Class Supplier
     End Sub
 
     Private Sub TPDocuments_Enter(sender As Object, e As EventArgs) Handles TPDocuments.Enter
-        If Not PageEntered(sender) Then Exit Sub
         Dim slPath As String
         Dim sql As String = "SELECT [FolderPath], [SuID] FROM Supplier WHERE [SuID] = " & gl_SUId
         Dim path As String = CStr(GetField(sql, "FolderPath", "string", False))
@@ -739,7 +728,6 @@ Partial Public Class Supplier
 
     'Enter and Leave routines for toggling and updating
     Private Sub TPGeneral_Enter(sender As Object, e As EventArgs) Handles TPGeneral.Enter
-        If Not PageEntered(sender) Then Exit Sub
         lblStatus.Text = "Viewing General information"
         Help.TbParameter.Text = "C1:1"
 
@@ -758,7 +746,6 @@ Partial Public Class Supplier
     End Sub
 
     Private Sub TPHistory_Enter(sender As Object, e As EventArgs) Handles TPHistory.Enter
-        If Not PageEntered(sender) Then Exit Sub
         lblStatus.Text = "Viewing history records"
         ' The first copies option is reselected on every entry, before the grid is refilled.
         RBCopies1.Checked = True

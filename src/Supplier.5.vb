@@ -146,7 +146,7 @@ Partial Public Class Supplier
             ColWidth(ColPos) = Header.Width
             rect = New RectangleF(ColX(ColPos), Y, ColWidth(ColPos), RowHeight)
             If rect.Width > 0 Then
-                grfx.DrawString(Header.Text, Font, Brush, rect) 'this should print the column header above the row
+                grfx.DrawString(Header.Text, Font, Brush, rect, pf.MidLeft) 'this should print the column header above the row
             End If
             X += Header.Width
             ColPos += 1
@@ -178,7 +178,7 @@ Partial Public Class Supplier
                 RowHeight = CInt(Math.Max(CSng(RowHeight), grfx.MeasureString(subitem.Text, Font, ColWidth(Col)).Height))
                 rect = New RectangleF(ColX(Col), Y, ColWidth(Col), RowHeight)
                 If rect.Width > 0 Then
-                    grfx.DrawString(subitem.Text, Font, Brush, rect)
+                    grfx.DrawString(subitem.Text, Font, Brush, rect, pf.MidLeft)
                 End If
                 Col += 1
             Next

@@ -56,6 +56,10 @@ Partial Class Supplier
     Friend WithEvents TPAddresses As TabPage
     Friend WithEvents LblAddressAdd As Label
     Friend WithEvents GbCAddress As GroupBox
+    Friend WithEvents PnlGeneral As Panel
+    Friend WithEvents PnlAddresses As Panel
+    Friend WithEvents PnlHistory As Panel
+    Friend WithEvents PnlDocuments As Panel
 
     'Builds the form's controls, menus and dialogs in their containers
     <System.Diagnostics.DebuggerStepThrough()> _
@@ -95,6 +99,10 @@ Partial Class Supplier
         Me.TPAddresses = New System.Windows.Forms.TabPage()
         Me.TPHistory = New System.Windows.Forms.TabPage()
         Me.TPDocuments = New System.Windows.Forms.TabPage()
+        Me.PnlGeneral = New System.Windows.Forms.Panel()
+        Me.PnlAddresses = New System.Windows.Forms.Panel()
+        Me.PnlHistory = New System.Windows.Forms.Panel()
+        Me.PnlDocuments = New System.Windows.Forms.Panel()
         Me.GbAddress = New System.Windows.Forms.GroupBox()
         Me.LblAddress1 = New System.Windows.Forms.Label()
         Me.TbAddress1 = New System.Windows.Forms.TextBox()
@@ -402,41 +410,61 @@ Partial Class Supplier
         Me.TabControl1.Size = New System.Drawing.Size(860, 470)
         Me.TabControl1.TabIndex = 11
         'TPGeneral
-        Me.TPGeneral.Controls.Add(Me.GbAddress)
-        Me.TPGeneral.Controls.Add(Me.GbConnection)
-        Me.TPGeneral.Controls.Add(Me.GbFormat)
-        Me.TPGeneral.Controls.Add(Me.GbNotes)
-        Me.TPGeneral.Controls.Add(Me.GBContact)
+        Me.TPGeneral.Controls.Add(Me.PnlGeneral)
         Me.TPGeneral.Name = "TPGeneral"
         Me.TPGeneral.TabIndex = 0
         Me.TPGeneral.Text = "General"
         'TPAddresses
-        Me.TPAddresses.Controls.Add(Me.GbAdditional)
-        Me.TPAddresses.Controls.Add(Me.LblAddressAdd)
-        Me.TPAddresses.Controls.Add(Me.GbCAddress)
-        Me.TPAddresses.Controls.Add(Me.GbConnections)
-        Me.TPAddresses.Controls.Add(Me.gbAAction)
-        Me.TPAddresses.Controls.Add(Me.GbARecord)
+        Me.TPAddresses.Controls.Add(Me.PnlAddresses)
         Me.TPAddresses.Name = "TPAddresses"
         Me.TPAddresses.TabIndex = 1
         Me.TPAddresses.Text = "Contacts"
         'TPHistory
-        Me.TPHistory.Controls.Add(Me.GbHistory)
-        Me.TPHistory.Controls.Add(Me.GbAddRecord)
-        Me.TPHistory.Controls.Add(Me.GbPrint)
-        Me.TPHistory.Controls.Add(Me.GbPrintAll)
-        Me.TPHistory.Controls.Add(Me.ListView1)
+        Me.TPHistory.Controls.Add(Me.PnlHistory)
         Me.TPHistory.Name = "TPHistory"
         Me.TPHistory.TabIndex = 2
         Me.TPHistory.Text = "History"
         'TPDocuments
-        Me.TPDocuments.Controls.Add(Me.GBDocs)
-        Me.TPDocuments.Controls.Add(Me.GBCreate)
-        Me.TPDocuments.Controls.Add(Me.GBImport)
-        Me.TPDocuments.Controls.Add(Me.GBDocDelete)
+        Me.TPDocuments.Controls.Add(Me.PnlDocuments)
         Me.TPDocuments.Name = "TPDocuments"
         Me.TPDocuments.TabIndex = 3
         Me.TPDocuments.Text = "Documents"
+        'PnlGeneral
+        Me.PnlGeneral.Controls.Add(Me.GbAddress)
+        Me.PnlGeneral.Controls.Add(Me.GbConnection)
+        Me.PnlGeneral.Controls.Add(Me.GbFormat)
+        Me.PnlGeneral.Controls.Add(Me.GbNotes)
+        Me.PnlGeneral.Controls.Add(Me.GBContact)
+        Me.PnlGeneral.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.PnlGeneral.Name = "PnlGeneral"
+        Me.PnlGeneral.TabIndex = 0
+        'PnlAddresses
+        Me.PnlAddresses.Controls.Add(Me.GbAdditional)
+        Me.PnlAddresses.Controls.Add(Me.LblAddressAdd)
+        Me.PnlAddresses.Controls.Add(Me.GbCAddress)
+        Me.PnlAddresses.Controls.Add(Me.GbConnections)
+        Me.PnlAddresses.Controls.Add(Me.gbAAction)
+        Me.PnlAddresses.Controls.Add(Me.GbARecord)
+        Me.PnlAddresses.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.PnlAddresses.Name = "PnlAddresses"
+        Me.PnlAddresses.TabIndex = 0
+        'PnlHistory
+        Me.PnlHistory.Controls.Add(Me.GbHistory)
+        Me.PnlHistory.Controls.Add(Me.GbAddRecord)
+        Me.PnlHistory.Controls.Add(Me.GbPrint)
+        Me.PnlHistory.Controls.Add(Me.GbPrintAll)
+        Me.PnlHistory.Controls.Add(Me.ListView1)
+        Me.PnlHistory.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.PnlHistory.Name = "PnlHistory"
+        Me.PnlHistory.TabIndex = 0
+        'PnlDocuments
+        Me.PnlDocuments.Controls.Add(Me.GBDocs)
+        Me.PnlDocuments.Controls.Add(Me.GBCreate)
+        Me.PnlDocuments.Controls.Add(Me.GBImport)
+        Me.PnlDocuments.Controls.Add(Me.GBDocDelete)
+        Me.PnlDocuments.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.PnlDocuments.Name = "PnlDocuments"
+        Me.PnlDocuments.TabIndex = 0
         'GbAddress
         Me.GbAddress.Controls.Add(Me.LblAddress1)
         Me.GbAddress.Controls.Add(Me.TbAddress1)
