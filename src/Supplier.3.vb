@@ -30,6 +30,10 @@ Partial Public Class Supplier
         Else
             SupplierDataLoad()
             AddressDataLoad()
+            ' Find is closed as soon as its click is done, as SetMode(1) closes it for a new supplier:
+            ' Mono, closing it at the first edit, raises the edited box's Leave (and its question) in
+            ' the middle of the close.
+            BeginInvoke(Sub() CustomerFind.Close())
         End If
     End Sub
 
