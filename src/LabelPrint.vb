@@ -2,7 +2,7 @@ Imports bpac
 
 Module LabelPrint
 
-    Public Sub BrotherPrint(ByVal LabelAddress As String)
+    Public Sub BrotherPrint(ByVal LabelAddress As String, Optional ByVal LabelName As String = Nothing)
         'Assumes label has only two lines: salutation and address
 
         Dim LabelPrinter As String = CStr(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Alvobex\ServiceAdmin", "LabelPrinter", ""))
@@ -19,7 +19,7 @@ Module LabelPrint
             With Customer
                 If doc.Open(RootFolder) Then
                     ' The template must contain objects named "FullName" and "Address".
-                    doc.GetObject("FullName").Text = CStr(.CmbTitle.Text) & " " & CStr(.CmbFirstName.Text) & " " & CStr(.CmbLastName.Text)
+                    doc.GetObject("FullName").Text = If(LabelName, CStr(.CmbTitle.Text) & " " & CStr(.CmbFirstName.Text) & " " & CStr(.CmbLastName.Text))
                     doc.GetObject("Address").Text = LabelAddress
                     doc.SetPrinter(LabelPrinter, True)
                     doc.StartPrint(RootFolder, bpac.PrintOptionConstants.bpoDefault)

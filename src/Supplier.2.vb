@@ -590,7 +590,7 @@ Partial Public Class Supplier
                 ' The postcode goes on the same line as the last line written, after a space.
                 LblAddress = (LblAddress & " " & TbPostcode.Text)
             End If
-            BrotherPrint(LblAddress)
+            BrotherPrint(LblAddress, CmbTitle.Text & " " & CmbFirstName.Text & " " & CmbLastName.Text)
         Else
             AutohideMsg("Printer Not found - please Set up In Options Form", 0)
         End If

@@ -1,8 +1,8 @@
 ' Stands in for the Google APIs client libraries (Google.Apis.Auth, Google.Apis.Calendar.v3), which
 ' can't be had here, and for Google's sign-in and calendar servers: only the members ClsCalendar.vb
-' calls. Signing in reads the client secrets and opens the FileDataStore folder (under
-' ~/.config); a user's calendar is the file <user>.xml in that folder, so an event inserted there
-' is listed by a later List.
+' calls. Signing in reads the client secrets (stubs/client_secrets.json, copied beside SA.exe)
+' and opens the FileDataStore folder (under ~/.config); a user's calendar is the file <user>.xml in
+' that folder, so an event inserted there is listed by a later List.
 Imports System.IO
 Imports System.Threading
 Imports System.Xml.Serialization
