@@ -161,7 +161,6 @@ Public Class SupplierTests
         Dim Pd As Drawing.Printing.PrintDocument = GetType(Supplier).GetField("_Pd", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(S)
         Assert.Equal("Cust", Pd.DefaultPageSettings.PaperSize.PaperName)
 
-        File.WriteAllText("client_secrets.json", "{""installed"":{""client_id"":""test"",""client_secret"":""test""}}")
         Answering(Sub() S.BtnCalendar.PerformClick())
         Dim Calendar = File.ReadAllText(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "Calendar.VB.Sample", "calendar.user@mail.example.xml"))
         Assert.Contains("<Description>Stock check</Description>", Calendar)
