@@ -87,7 +87,7 @@ Public Class HistoryListPrint
         yPosn = yZero
         If iPage = 0 Then
             ' Output the report title as a header and center it. Adjust yPosning.
-            yPosn = pf.PrintCellText(stReportHead, yPosn, xZero, PWArea, e, pf.FntTitle,
+            yPosn = pf.PrintCellText(stReportHead, xZero, yPosn, PWArea, e, pf.FntTitle,
                           pf.MidCenter, False)
         End If
         yPosn += 10

@@ -85,11 +85,11 @@ Partial Public Class Invoice
             .CurrentRow.Cells(2).Value = .CurrentRow.Index + 1
             m_LineEdit = True
             If DgvInvoice.CurrentCell.ColumnIndex = 3 Then
+                gl_InvoiceId = CInt(Me.TbInvoiceNo.Text)
                 Dim SQL As String = "SELECT * FROM LineEntry WHERE InvNo = " & gl_InvoiceId & " AND LineNo = " & DgvInvoice.CurrentRow.Index + 1
                 If .CurrentRow.Cells(3).Value Is DBNull.Value Then
                     m_LineQty = 0
                 Else
-                    gl_InvoiceId = CInt(Me.TbInvoiceNo.Text)
                     If Len(SQL) > 20 Then
                         m_LineQty = CInt(GetField(SQL, "Qty", "string", False))
                     End If
@@ -317,7 +317,7 @@ Partial Public Class Invoice
     End Sub
 
     Private Sub X100ToolStripMenuItem_Click(sender As Object, e As EventArgs)
-        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Alvobex\ServiceAdmin", "PrinterFile", "Address2.lbx")
+        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Alvobex\ServiceAdmin", "PrinterFile", "Address3.lbx")
         Customer.LabelPrint()
     End Sub
 

@@ -232,8 +232,8 @@ Public Class InvoiceFind
             CurrentStep = "Set CustomerRef values"
             ' Customer names the form's default instance. After the Close above, the next
             ' reference to it creates a new form.
-            CustomerRef.CUId = DgvInvoice("CuID", li_RowIndex).Value
-            gl_CUId = DgvInvoice("CUID", li_RowIndex).Value
+            CustomerRef.CUId = DgvInvoice("Cuid", li_RowIndex).Value
+            gl_CUId = DgvInvoice("Cuid", li_RowIndex).Value
             'Collect the last Title etc. from the chosen record
             CustomerRef.Title = ""
             CustomerRef.FirstName = ""
@@ -267,7 +267,7 @@ Public Class InvoiceFind
         ' flag row alone
         If DgvInvoice.Rows.Count > 0 Then
             Dim li_RowIndex As Integer = DgvInvoice.CurrentRow.Index
-            gl_CUId = DgvInvoice("CUId", li_RowIndex).Value
+            gl_CUId = DgvInvoice("Cuid", li_RowIndex).Value
             gl_InvoiceId = DgvInvoice("InvNo", li_RowIndex).Value
             gl_Parameter = 0
             CurrentStep = "Show Invoice Form"

@@ -92,8 +92,8 @@ Public Class ReportCustomerList
             .Columns("Postcode").HeaderText = "Postcode"
             .Columns("DateLastContact").HeaderText = "Last Contact"
             '
-            If DgvReport.Rows.Count > 1 Then
-                LblTotals.Text = DgvReport.Rows.Count - 1 & " records found."
+            If DgvReport.Rows.Count > 0 Then
+                LblTotals.Text = DgvReport.Rows.Count & " records found."
             Else
                 LblTotals.Text = "No matching records found"
             End If
@@ -108,7 +108,7 @@ Public Class ReportCustomerList
         Dim MyMessage As String = "OpenCustomerForm succeeded"
         Dim SR As Integer
 
-        If DgvReport.Rows.Count > 1 Then
+        If DgvReport.Rows.Count > 0 Then
 
             ' On Error Resume Next stays on to the end of the method. A step that fails is skipped
             ' and the steps after it still run.
@@ -123,8 +123,8 @@ Public Class ReportCustomerList
             MyMessage = "Set CustomerRef values"
             ' CuID is read by column name, so this does not depend on the column order of the
             ' query.
-            CustomerRef.CUId = DgvReport.Item("CuID", SR).Value
-            gl_CUId = DgvReport.Item("CuID", SR).Value
+            CustomerRef.CUId = DgvReport.Item("Cuid", SR).Value
+            gl_CUId = DgvReport.Item("Cuid", SR).Value
 
             MyMessage = "Rename MainSelect_Button1 legend"
             MainSelect.LblCurrent.Visible = True

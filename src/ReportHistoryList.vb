@@ -122,10 +122,10 @@ Public Class ReportHistoryList
             Call StandardWA.SetRef(0, 0) ' clear values for CustomerRef
 
             mMsg = "Set CustomerRef values"
-            CustomerRef.CUId = CLng(DgvReport.Item("CuID", I).Value)
+            CustomerRef.CUId = CLng(DgvReport.Item("Customer.CuID", I).Value)
 
             ' Set invoice globals
-            gl_CUId = CInt(DgvReport.Item("CuID", I).Value)
+            gl_CUId = CInt(DgvReport.Item("Customer.CuID", I).Value)
 
 
             mMsg = "Rename MainSelect_Button1 legend"
@@ -153,7 +153,7 @@ Public Class ReportHistoryList
         If Not Mode Then
             'set Start to the first day of last month and End to the end of that month
 
-            DtpStartDate.Text = (Year(Now().AddMonths(-1))).ToString() + "-" + (Month(Now().AddMonths(-1))).ToString() + "-01"
+            DtpStartDate.Value = CDate((Year(Now().AddMonths(-1))).ToString() + "-" + (Month(Now().AddMonths(-1))).ToString() + "-01")
 
             ' Month + 1 would be 13 for a December start, which the DateTime constructor rejects,
             ' so December rolls to month 1 of the next year.

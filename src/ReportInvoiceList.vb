@@ -319,7 +319,7 @@ Private Sub DgvReport_DoubleClick(ByVal sender As Object, ByVal e As System.Even
 
     gl_InvoiceId = DgvReport("Invoice.InvNo", DgvReport.CurrentRow.Index).Value             'Set InvNo
     gl_CUId = DgvReport("Invoice.CuID", DgvReport.CurrentRow.Index).Value             'Set customer Id
-    Gb_Paid = DgvReport("Invoice.Balance", DgvReport.CurrentRow.Index).Value            'Set Paid flag
+    Gb_Paid = DgvReport("Invoice.Paid", DgvReport.CurrentRow.Index).Value            'Set Paid flag
     OpenCustomerForm()                                                             'Start Customer form
     ' This is set after OpenCustomerForm because that call recreates the Customer form, and a tab
     ' chosen earlier would be lost.

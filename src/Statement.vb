@@ -304,7 +304,7 @@ Public Class Statement
     End Sub
 
     Private Sub X100ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles X100ToolStripMenuItem.Click
-        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Alvobex\ServiceAdmin", "PrinterFile", "Address2.lbx")
+        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Alvobex\ServiceAdmin", "PrinterFile", "Address3.lbx")
         Customer.LabelPrint()
     End Sub
 
