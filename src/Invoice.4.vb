@@ -86,6 +86,9 @@ Partial Public Class Invoice
             .Columns("Extension").DefaultCellStyle.Format = "C"
         End With
         GbLineEntry.Enabled = True
+        ' Payments is shown here, not typed (the box is disabled). Mono validates every box as the form
+        ' closes, which would write this shown amount back over a payment made since on Customer.
+        TbPayments.CausesValidation = False
         SetSubTotal()
 
         If Not m_HandlerAdded Then

@@ -10,8 +10,9 @@ Public Class ReportStatementList
 
     Private Sub FillStatementGrid()
         Dim Owing As New DataTable
+        ' Times 1.0 so that every sum is read as an amount with pence, whatever the first row holds.
         Using DA As New OleDbDataAdapter("SELECT Customer.CuID, Customer.LastName, Customer.FirstName, Customer.Company, Customer.Phone, " &
-                "SUM(Invoice.Balance) AS Owed FROM Customer INNER JOIN Invoice ON Customer.CuID = Invoice.CuID " &
+                "SUM(Invoice.Balance * 1.0) AS Owed FROM Customer INNER JOIN Invoice ON Customer.CuID = Invoice.CuID " &
                 "WHERE Invoice.Balance > 0 GROUP BY Customer.CuID, Customer.LastName, Customer.FirstName, Customer.Company, Customer.Phone " &
                 "ORDER BY Customer.LastName", Start.gs_Connection)
             DA.Fill(Owing)

@@ -91,7 +91,6 @@ Partial Class Reports
         Me.RbList3.TabIndex = 3
         Me.RbList3.Text = "Statement List"
         Me.RbList3.UseVisualStyleBackColor = True
-        Me.RbList3.Visible = False
         '
         'RbList2
         '

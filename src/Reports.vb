@@ -57,8 +57,7 @@ Public Class Reports
 
         Dim ErrorValue As Boolean = False
 
-        ' The buttons share GbReport, so at most one branch runs; RbList3 starts hidden, so its
-        ' branch needs it shown first.
+        ' The buttons share GbReport, so at most one branch runs.
         If Me.RbList0.Checked = True Then
             'specifier for which report to show.......
             ReportCustomerList.MdiParent = Main
