@@ -8,6 +8,7 @@ Imports Mono.Data.Sqlite
 ''' the statement, parts and the reports; then the rules they rest on.
 ''' </summary>
 Public Class InvoiceTests
+    Implements IDisposable
 
     Public Sub New()
         Init()
@@ -15,6 +16,10 @@ Public Class InvoiceTests
         Registry.SetValue(KeyName, "WordPrint", "True")
         ' The forms open as children of Main, as the program's do.
         Forms.Main.Show()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Forms.Main.Hide()
     End Sub
 
     Private Shared Sub Fire(Target As Object, Handler As String, Optional E As EventArgs = Nothing)
