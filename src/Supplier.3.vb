@@ -20,6 +20,9 @@ Partial Public Class Supplier
     ''' The callers set TbParameter1 before Show: 1 opens a new Supplier, 0 shows the Supplier gl_SUId.
     ''' </summary>
     Private Sub Supplier_Load(sender As Object, e As EventArgs) Handles Me.Load
+        ' Mono makes a grid's automatic columns again when its handle is made, which would drop the
+        ' styling its tab's Enter gives them; the handles are made here, before any fill.
+        Dim GridHandles() As IntPtr = {DGVHistory.Handle, DGVDocs.Handle}
         CombosFill()
         GetTooltips()
         If TbParameter1.Text = 1 Then
@@ -27,6 +30,10 @@ Partial Public Class Supplier
         Else
             SupplierDataLoad()
             AddressDataLoad()
+            ' Find is closed as soon as its click is done, as SetMode(1) closes it for a new supplier:
+            ' Mono, closing it at the first edit, raises the edited box's Leave (and its question) in
+            ' the middle of the close.
+            BeginInvoke(Sub() CustomerFind.Close())
         End If
     End Sub
 
@@ -231,6 +238,7 @@ Partial Public Class Supplier
         ' The command builder derives the UPDATE from this SELECT, so the returned columns must
         ' include the Contact primary key.
         m_CB3 = New OleDb.OleDbCommandBuilder(m_DA3)
+        m_DataTable3 = New DataTable
         m_DA3.Fill(m_DataTable3)
         ' Screen values are copied only when editing a person with CurrentTab 2. In any other case
         ' no edits are written from here.
@@ -455,12 +463,12 @@ Partial Public Class Supplier
         Select Case m_Editstate
             Case 0                  'no changes taking place
             Case 1                  'adding supplier
-                If MsgBox("Update Supplier record before closing?", vbYesNo, "Question") = vbYes Then
-                    SupplierUpdate(TabControl1.TabIndex)
+                If MsgBox("Save Supplier record before closing?", vbYesNo, "Question") = vbYes Then
+                    SupplierSave()
                 End If
             Case 2                  'adding address
-                If MsgBox("Update Person record before closing?", vbYesNo, "Question") = vbYes Then
-                    AddressUpdate(TabControl1.TabIndex)
+                If MsgBox("Save Person record before closing?", vbYesNo, "Question") = vbYes Then
+                    AddressSaveNew()
                 End If
             Case 3                  'viewing/edit address record
             Case 4                  'Adding new Job
@@ -468,12 +476,12 @@ Partial Public Class Supplier
             Case 6                  'Adding new note
 
             Case 11                 'Editing current record
-                If MsgBox("Save Supplier record before closing?", vbYesNo, "Question") = vbYes Then
-                    SupplierSave()              'save Supplier details (from CU form as copy)
+                If MsgBox("Update Supplier record before closing?", vbYesNo, "Question") = vbYes Then
+                    SupplierUpdate(TabControl1.SelectedIndex + 1)
                 End If
             Case 12                 'Editing current address record
-                If MsgBox("Save Person record before closing?", vbYesNo, "Question") = vbYes Then
-                    AddressSaveNew()
+                If MsgBox("Update Person record before closing?", vbYesNo, "Question") = vbYes Then
+                    AddressUpdate(TabControl1.SelectedIndex + 1)
                 End If
             Case 13                 'edit address record
         End Select

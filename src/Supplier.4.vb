@@ -18,7 +18,7 @@ Partial Public Class Supplier
     '>>>>>>>>>>>>>>>>>
 
     Private Sub CmbCLastName_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmbCLastName.Enter
-        If Len(CmbCounty.Text) = 0 Then gc_Action = True
+        If Len(CmbCLastName.Text) = 0 Then gc_Action = True
     End Sub
 
     Private Sub CmbCLastName_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles CmbCLastName.KeyPress
@@ -241,7 +241,7 @@ Partial Public Class Supplier
     End Sub
 
     Private Sub CmbTitle_MouseUp(sender As Object, e As MouseEventArgs) Handles CmbTitle.MouseUp
-        If CmbCCity.SelectionStart = 0 Then
+        If CmbTitle.SelectionStart = 0 Then
             gc_Action = True
         Else
             gc_Action = False
