@@ -170,7 +170,7 @@ Public Class CustomerTests
     End Sub
 
     <Fact>
-    Public Sub A_visit_is_added_opened_from_the_grid_written_to_the_calendar_and_both_visits_listed()
+    Public Sub A_visit_is_added_opened_from_the_grid_written_to_the_calendar_both_listed_and_printed()
         Dim C As Customer = Added("Mr", "His", "Historytest")
         C.TabControl1.SelectedTab = C.TPHistory
         Assert.False(C.DGVHistory.Columns("CUId").Visible)
@@ -193,6 +193,9 @@ Public Class CustomerTests
         Forms.History.BtnSave.PerformClick()
         Assert.Equal(2, C.DGVHistory.RowCount)
         Assert.Equal(2L, Run("SELECT COUNT(*) FROM History WHERE [CUId] = ? AND [LastName] = 'Historytest'", gl_CUId))
+        Answering(Sub() C.BtnPrint.PerformClick(), DialogResult.Yes)
+        Dim Pd As Drawing.Printing.PrintDocument = GetType(Customer).GetField("_Pd", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(C)
+        Assert.Equal("Cust", Pd.DefaultPageSettings.PaperSize.PaperName)
     End Sub
 
     <Fact>
