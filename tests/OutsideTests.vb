@@ -101,6 +101,7 @@ Public Class OutsideTests
         Assert.Contains("FullName: Mr Len Label" & vbLf & "Address: 1 Label Lane" & vbCrLf & "Bath BA1 1LL", Printed)
         Assert.Contains("FullName: Mrs Sue Supply" & vbLf & "Address: 9 Trade Park", Printed)
 
+        File.Delete(DataDir & "Templates/Address3.lbx")
         Answering(Sub() C.X100ToolStripMenuItem.PerformClick())
         Assert.Contains(Forms.Main.DgvAutotext.Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells(0).Value) = "Label file Address3.lbx not found or incorrect label type chosen!")
     End Sub
