@@ -8,50 +8,18 @@ Imports Mono.Data.Sqlite
 ''' test opens its own customer and puts the settings and the program's globals back as they were.
 ''' </summary>
 Public Class CustomerTests
-    Implements IDisposable
-
-    Private ReadOnly Key As RegistryKey
-    Private ReadOnly SavedValues As Dictionary(Of String, Object)
-    Private ReadOnly SavedGlobals As Dictionary(Of FieldInfo, Object)
+    Inherits ProgramTest
 
     Public Sub New()
-        Init()
-        Key = Registry.CurrentUser.OpenSubKey("Software\Alvobex\ServiceAdmin", True)
-        SavedValues = Key.GetValueNames().ToDictionary(Function(N) N, Function(N) Key.GetValue(N))
-        SavedGlobals = GetType(Start).GetFields().Where(Function(F) Not F.IsLiteral).ToDictionary(Function(F) F, Function(F) F.GetValue(Nothing))
         Forms.Main.Show()
     End Sub
 
-    Public Sub Dispose() Implements IDisposable.Dispose
+    Public Overrides Sub Dispose()
         For Each F As Form In Application.OpenForms.Cast(Of Form).Where(Function(O) TypeOf O Is Customer Or TypeOf O Is History).ToList()
             F.Dispose()
         Next
-        For Each N As String In Key.GetValueNames()
-            If Not SavedValues.ContainsKey(N) Then Key.DeleteValue(N)
-        Next
-        For Each V In SavedValues : Key.SetValue(V.Key, V.Value) : Next
-        For Each G In SavedGlobals : G.Key.SetValue(Nothing, G.Value) : Next
-        Forms.Main.Hide()
+        MyBase.Dispose()
     End Sub
-
-    ''' <summary>
-    ''' Raises a control's event the way the user's action does (Leave, KeyUp, CellMouseUp …), so
-    ''' the form's own joined handler runs.
-    ''' </summary>
-    Private Sub Raise(C As Control, OnEvent As String, Optional E As EventArgs = Nothing)
-        C.GetType().GetMethod(OnEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(C, {If(E, EventArgs.Empty)})
-    End Sub
-
-    Private Function Run(Sql As String, ParamArray Values() As Object) As Object
-        Using Cn As New SqliteConnection("Data Source=" & DataDir & "SA.mdb")
-            Cn.Open()
-            Using Cmd As SqliteCommand = Cn.CreateCommand()
-                Cmd.CommandText = Sql
-                For Each V In Values : Cmd.Parameters.Add(New SqliteParameter With {.Value = V}) : Next
-                Return Cmd.ExecuteScalar()
-            End Using
-        End Using
-    End Function
 
     ''' <summary>
     ''' Opens the Customer form as its callers do: TbParameter1 "1" for a new customer, "0" for
@@ -79,11 +47,11 @@ Public Class CustomerTests
     ''' An invoice's Payments, Balance and Paid as stored.
     ''' </summary>
     Private Function Payment(InvNo As Integer) As Object()
-        Return {"Payments", "Balance", "Paid"}.Select(Function(F) Run("SELECT [" & F & "] FROM Invoice WHERE [InvNo] = ?", InvNo)).ToArray()
+        Return {"Payments", "Balance", "Paid"}.Select(Function(F) Run("SA.mdb", "SELECT [" & F & "] FROM Invoice WHERE [InvNo] = ?", InvNo)).ToArray()
     End Function
 
     Private Sub AddInvoice(InvNo As Integer, Total As Decimal, Payments As Decimal, Title As String)
-        Run("INSERT INTO Invoice ([InvNo], [CUId], [DateInv], [DateDue], [InvoiceTotal], [Payments], [Balance], [InvTitle]) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+        Run("SA.mdb", "INSERT INTO Invoice ([InvNo], [CUId], [DateInv], [DateDue], [InvoiceTotal], [Payments], [Balance], [InvTitle]) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
             InvNo, gl_CUId, Today, Today.AddDays(30), Total, Payments, Total - Payments, Title)
     End Sub
 
@@ -110,7 +78,7 @@ Public Class CustomerTests
     Public Sub A_new_customer_is_saved_and_found_again_a_namesake_shows_the_duplicate_box()
         Dim C As Customer = Added("Mr", "Ann", "Addtest")
         Dim Id As Integer = gl_CUId
-        Assert.Equal("Addtest", Run("SELECT [LastName] FROM Customer WHERE [Cuid] = ?", Id))
+        Assert.Equal("Addtest", Run("SA.mdb", "SELECT [LastName] FROM Customer WHERE [Cuid] = ?", Id))
         C.Dispose()
         C = Open("0")
         Assert.Equal("ARef" & Id, C.TbAutoRef.Text)
@@ -119,7 +87,7 @@ Public Class CustomerTests
         C = Added("Mr", "Ann", "Addtest")
         Assert.True(C.gbDuplicate.Visible)
         Assert.Equal("[None],  (" & Id & ")", C.LbDuplicate.Items(0))
-        Assert.Equal(1L, Run("SELECT COUNT(*) FROM Customer WHERE [LastName] = ?", "Addtest"))
+        Assert.Equal(1L, Run("SA.mdb", "SELECT COUNT(*) FROM Customer WHERE [LastName] = ?", "Addtest"))
         C.Dispose()
         C = Open("1")
         Raise(C.CmbLastName, "OnLeave")
@@ -161,12 +129,12 @@ Public Class CustomerTests
         Assert.Equal({"Bob", "Record 2 Of 2"}, {C.CmbCFirstName.Text, C.GbARecord.Text})
         C.TbCEmail.Text = "bob@example.com" : Raise(C.TbCEmail, "OnKeyUp", New KeyEventArgs(Keys.M))
         Answering(Sub() Raise(C.TPAddresses, "OnLeave"), DialogResult.Yes)
-        Assert.Equal("bob@example.com", Run("SELECT [Email] FROM Contact WHERE [CuID] = ? AND [Contact] = 'Bob'", Id))
-        Assert.Equal("", Run("SELECT [Email] FROM Contact WHERE [CuID] = ? AND [Contact] = 'Ann'", Id))
+        Assert.Equal("bob@example.com", Run("SA.mdb", "SELECT [Email] FROM Contact WHERE [CuID] = ? AND [Contact] = 'Bob'", Id))
+        Assert.Equal("", Run("SA.mdb", "SELECT [Email] FROM Contact WHERE [CuID] = ? AND [Contact] = 'Ann'", Id))
         C.BtnANew.PerformClick()
         C.CmbCFirstName.Text = "Cy"
         C.BtnACancel.PerformClick()
-        Assert.Equal(2L, Run("SELECT COUNT(*) FROM Contact WHERE [CuID] = ?", Id))
+        Assert.Equal(2L, Run("SA.mdb", "SELECT COUNT(*) FROM Contact WHERE [CuID] = ?", Id))
     End Sub
 
     <Fact>
@@ -192,7 +160,7 @@ Public Class CustomerTests
         Forms.History.TbTitle.Text = "Second visit"
         Forms.History.BtnSave.PerformClick()
         Assert.Equal(2, C.DGVHistory.RowCount)
-        Assert.Equal(2L, Run("SELECT COUNT(*) FROM History WHERE [CUId] = ? AND [LastName] = 'Historytest'", gl_CUId))
+        Assert.Equal(2L, Run("SA.mdb", "SELECT COUNT(*) FROM History WHERE [CUId] = ? AND [LastName] = 'Historytest'", gl_CUId))
         Answering(Sub() C.BtnPrint.PerformClick(), DialogResult.Yes)
         Dim Pd As Drawing.Printing.PrintDocument = GetType(Customer).GetField("_Pd", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(C)
         Assert.Equal("Cust", Pd.DefaultPageSettings.PaperSize.PaperName)
@@ -211,7 +179,7 @@ Public Class CustomerTests
         Forms.Statement.Close()
         C.TabControl1.SelectedTab = C.TpQuotes
         Answering(Sub() C.BtnConvertQ.PerformClick(), DialogResult.Yes)
-        Assert.Equal("Invoice", Run("SELECT [InvTitle] FROM Invoice WHERE [InvNo] = 7002"))
+        Assert.Equal("Invoice", Run("SA.mdb", "SELECT [InvTitle] FROM Invoice WHERE [InvNo] = 7002"))
         Answering(Sub() C.BtnQuoteAdd.PerformClick())
         Assert.True(Forms.Invoice.Visible)
         Forms.Invoice.Close()
@@ -228,7 +196,7 @@ Public Class CustomerTests
         C.TbPayment.Text = "70"
         C.BtnPaymentAdd.PerformClick()
         Assert.Equal(New Object() {100D, 0D, True}, Payment(7101))
-        Assert.Equal(Today, CDate(Run("SELECT [DatePaid] FROM Invoice WHERE [InvNo] = 7101")).Date)
+        Assert.Equal(Today, CDate(Run("SA.mdb", "SELECT [DatePaid] FROM Invoice WHERE [InvNo] = 7101")).Date)
     End Sub
 
     <Fact>
@@ -252,7 +220,7 @@ Public Class CustomerTests
         C.TabControl1.SelectedTab = C.TPDocuments
         Answering(Sub() C.BtnCreateDocFolder.PerformClick(), DialogResult.Yes)
         Assert.True(Directory.Exists(C.TbDocsPath.Text))
-        Assert.Equal(C.TbDocsPath.Text, Run("SELECT [FolderPath] FROM Customer WHERE [Cuid] = ?", gl_CUId))
+        Assert.Equal(C.TbDocsPath.Text, Run("SA.mdb", "SELECT [FolderPath] FROM Customer WHERE [Cuid] = ?", gl_CUId))
         C.OpenFD.InitialDirectory = Source
         Choosing(Sub() C.BtnImportFiles.PerformClick(), """a.txt"" ""b.txt""")
         Assert.Equal("Files found:  2", C.LblFilesFound.Text)
@@ -267,7 +235,7 @@ Public Class CustomerTests
     Public Sub The_label_menu_prints_the_customer_name_and_address()
         Dim C As Customer = Added("Mrs", "Lab", "Labeltest")
         C.TbAddress1.Text = "2 Quay St" : C.TbPostcode.Text = "BS1 1AA"
-        Key.SetValue("LabelPrinter", "Brother QL-700")
+        Registry.SetValue(KeyName, "LabelPrinter", "Brother QL-700")
         Directory.CreateDirectory(DataDir & "Templates")
         File.WriteAllText(DataDir & "Templates/Address3.lbx", "")
         C.X100ToolStripMenuItem.PerformClick()
@@ -281,12 +249,12 @@ Public Class CustomerTests
         Dim C As Customer = Open("1")
         C.CmbTitle.Text = "Mr" : C.CmbFirstName.Text = "Close" : C.CmbLastName.Text = "Closetest"
         Answering(Sub() C.BtnClose.PerformClick(), DialogResult.Yes)
-        Assert.Equal(1L, Run("SELECT COUNT(*) FROM Customer WHERE [LastName] = 'Closetest'"))
+        Assert.Equal(1L, Run("SA.mdb", "SELECT COUNT(*) FROM Customer WHERE [LastName] = 'Closetest'"))
         C = Open("0")
         C.TbAddress1.Text = "3 Close Rd" : Raise(C.TbAddress1, "OnKeyUp", New KeyEventArgs(Keys.D))
         Answering(Sub() C.BtnClose.PerformClick(), DialogResult.Yes)
-        Assert.Equal(1L, Run("SELECT COUNT(*) FROM Customer WHERE [LastName] = 'Closetest'"))
-        Assert.Equal("3 Close Rd", Run("SELECT [Address1] FROM Customer WHERE [LastName] = 'Closetest'"))
+        Assert.Equal(1L, Run("SA.mdb", "SELECT COUNT(*) FROM Customer WHERE [LastName] = 'Closetest'"))
+        Assert.Equal("3 Close Rd", Run("SA.mdb", "SELECT [Address1] FROM Customer WHERE [LastName] = 'Closetest'"))
     End Sub
 
     <Fact>

@@ -27,13 +27,6 @@ Public Class InvoiceTests
     End Sub
 
     ''' <summary>
-    ''' Raises a control's event the way the user's action does, so the joined handler runs.
-    ''' </summary>
-    Private Shared Sub Raise(C As Control, OnEvent As String, Optional E As EventArgs = Nothing)
-        GetType(Control).GetMethod(OnEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(C, {If(E, EventArgs.Empty)})
-    End Sub
-
-    ''' <summary>
     ''' Runs SQL on the test database and returns the last id it inserted.
     ''' </summary>
     Private Shared Function Exec(Sql As String) As Integer

@@ -7,33 +7,9 @@ Imports Microsoft.Win32
 ''' settings and the program's globals back as they were, as the tests share them.
 ''' </summary>
 Public Class OptionsTests
-    Implements IDisposable
-
-    Private ReadOnly Key As RegistryKey
-    Private ReadOnly SavedValues As Dictionary(Of String, Object)
-    Private ReadOnly SavedGlobals As Dictionary(Of FieldInfo, Object)
+    Inherits ProgramTest
 
     Public Sub New()
-        Init()
-        Key = Registry.CurrentUser.OpenSubKey("Software\Alvobex\ServiceAdmin", True)
-        SavedValues = Key.GetValueNames().ToDictionary(Function(N) N, Function(N) Key.GetValue(N))
-        SavedGlobals = GetType(Start).GetFields().Where(Function(F) Not F.IsLiteral).ToDictionary(Function(F) F, Function(F) F.GetValue(Nothing))
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        For Each N As String In Key.GetValueNames()
-            If Not SavedValues.ContainsKey(N) Then Key.DeleteValue(N)
-        Next
-        For Each V In SavedValues : Key.SetValue(V.Key, V.Value) : Next
-        For Each G In SavedGlobals : G.Key.SetValue(Nothing, G.Value) : Next
-    End Sub
-
-    ''' <summary>
-    ''' Raises one of a control's events the way the user's action does (Leave, LostFocus,
-    ''' Validated, MouseClick), so the form's own joined handler runs.
-    ''' </summary>
-    Private Sub Raise(C As Control, OnEvent As String, Optional E As EventArgs = Nothing)
-        GetType(Control).GetMethod(OnEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(C, {If(E, EventArgs.Empty)})
     End Sub
 
     <Fact>

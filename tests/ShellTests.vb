@@ -8,37 +8,12 @@ Imports Mono.Data.Sqlite
 ''' Find Duplicates. Each test puts the settings and the program's globals back as they were.
 ''' </summary>
 Public Class ShellTests
-    Implements IDisposable
-
-    Private ReadOnly Key As RegistryKey
-    Private ReadOnly SavedValues As Dictionary(Of String, Object)
-    Private ReadOnly SavedGlobals As Dictionary(Of FieldInfo, Object)
+    Inherits ProgramTest
 
     Public Sub New()
-        Init()
-        Key = Registry.CurrentUser.OpenSubKey("Software\Alvobex\ServiceAdmin", True)
-        SavedValues = Key.GetValueNames().ToDictionary(Function(N) N, Function(N) Key.GetValue(N))
-        SavedGlobals = GetType(Start).GetFields().Where(Function(F) Not F.IsLiteral).ToDictionary(Function(F) F, Function(F) F.GetValue(Nothing))
         ' The timer pops up the first due Splat! of the user, so none of admin's is left due.
         Run("Reminder.mdb", "UPDATE Reminder SET [Done] = 1 WHERE [For] = ?", "admin")
         Forms.Main.Show()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        For Each N As String In Key.GetValueNames()
-            If Not SavedValues.ContainsKey(N) Then Key.DeleteValue(N)
-        Next
-        For Each V In SavedValues : Key.SetValue(V.Key, V.Value) : Next
-        For Each G In SavedGlobals : G.Key.SetValue(Nothing, G.Value) : Next
-        Forms.Main.Hide()
-    End Sub
-
-    ''' <summary>
-    ''' Raises a control's event the way the user's action does (MouseEnter, MouseMove, KeyUp,
-    ''' CellDoubleClick), so the form's own joined handler runs.
-    ''' </summary>
-    Private Sub Raise(C As Control, OnEvent As String, Optional E As EventArgs = Nothing)
-        C.GetType().GetMethod(OnEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(C, {If(E, EventArgs.Empty)})
     End Sub
 
     ''' <summary>
@@ -47,20 +22,6 @@ Public Class ShellTests
     Private Sub Handler(F As Form, Name As String, Optional E As EventArgs = Nothing)
         F.GetType().GetMethod(Name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(F, {Nothing, If(E, EventArgs.Empty)})
     End Sub
-
-    ''' <summary>
-    ''' Runs one statement on a test database and returns the first value it reads, if any.
-    ''' </summary>
-    Private Function Run(Db As String, Sql As String, ParamArray Values() As Object) As Object
-        Using Cn As New SqliteConnection("Data Source=" & DataDir & Db)
-            Cn.Open()
-            Using Cmd As SqliteCommand = Cn.CreateCommand()
-                Cmd.CommandText = Sql
-                For Each V In Values : Cmd.Parameters.Add(New SqliteParameter With {.Value = V}) : Next
-                Return Cmd.ExecuteScalar()
-            End Using
-        End Using
-    End Function
 
     Private Sub AddSplat(Subject As String, From As String, RDate As Date, RTime As String, Optional ForUser As String = "admin", Optional Done As Boolean = False)
         Run("Reminder.mdb", "INSERT INTO Reminder ([Subject], [Comment], [RDate], [RTime], [User], [For], [Done]) VALUES (?, ?, ?, ?, ?, ?, ?)",

@@ -22,34 +22,12 @@ Public Class SupplierTests
         Forms.Main.Hide()
     End Sub
 
-    ''' <summary>
-    ''' Raises a control's event the way the user's action does (Leave, KeyUp, MouseUp …), so the
-    ''' form's own joined handler runs.
-    ''' </summary>
-    Private Shared Sub Raise(C As Object, OnEvent As String, Optional E As EventArgs = Nothing)
-        C.GetType().GetMethod(OnEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(C, {If(E, EventArgs.Empty)})
-    End Sub
-
     Private Shared Function EditState(S As Supplier) As Integer
         Return GetType(Supplier).GetField("m_Editstate", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(S)
     End Function
 
-    ''' <summary>
-    ''' Runs one statement on the test database and returns the first value it reads, if any.
-    ''' </summary>
-    Private Shared Function Run(Sql As String, ParamArray Values() As Object) As Object
-        Using Cn As New SqliteConnection("Data Source=" & DataDir & "SA.mdb")
-            Cn.Open()
-            Using Cmd As SqliteCommand = Cn.CreateCommand()
-                Cmd.CommandText = Sql
-                For Each V In Values : Cmd.Parameters.Add(New SqliteParameter With {.Value = V}) : Next
-                Return Cmd.ExecuteScalar()
-            End Using
-        End Using
-    End Function
-
     Private Shared Function NewSupplier(LastName As String, Optional Company As String = "") As Integer
-        Return CInt(Run("INSERT INTO Supplier (Title, FirstName, LastName, Company, Address1, City, County, Postcode, DateCreated, CreatedBy) VALUES ('Mr', 'Sam', ?, ?, '1 Mill Lane', 'Bath', 'Somerset', 'BA1 1LL', '2026-01-02 00:00:00', 'admin'); SELECT last_insert_rowid()", LastName, Company))
+        Return CInt(Run("SA.mdb", "INSERT INTO Supplier (Title, FirstName, LastName, Company, Address1, City, County, Postcode, DateCreated, CreatedBy) VALUES ('Mr', 'Sam', ?, ?, '1 Mill Lane', 'Bath', 'Somerset', 'BA1 1LL', '2026-01-02 00:00:00', 'admin'); SELECT last_insert_rowid()", LastName, Company))
     End Function
 
     ''' <summary>
@@ -97,7 +75,7 @@ Public Class SupplierTests
         Assert.True(S.gbDuplicate.Visible)
         Assert.Contains("(" & Id & ")", S.LbDuplicate.Items(0).ToString)
         Answering(Sub() S.BtnContinue.PerformClick(), DialogResult.Yes)
-        Assert.Equal(2L, Run("SELECT COUNT(*) FROM Supplier WHERE LastName = 'Findley'"))
+        Assert.Equal(2L, Run("SA.mdb", "SELECT COUNT(*) FROM Supplier WHERE LastName = 'Findley'"))
     End Sub
 
     <Fact>
@@ -140,9 +118,9 @@ Public Class SupplierTests
             S.TbCEmail.Text = S.CmbCFirstName.Text & "@contactson.example" : Raise(S.TbCEmail, "OnKeyUp", Key)
             Answering(Sub() S.TabControl1.SelectedTab = S.TPGeneral, DialogResult.Yes)
         Next
-        Assert.Equal(2L, Run("SELECT COUNT(*) FROM Contact WHERE SuID = ?", Id))
-        Assert.Equal("Jane@contactson.example", Run("SELECT Email FROM Contact WHERE SuID = ? AND Contact = 'Jane'", Id))
-        Assert.Equal("Tom@contactson.example", Run("SELECT Email FROM Contact WHERE SuID = ? AND Contact = 'Tom'", Id))
+        Assert.Equal(2L, Run("SA.mdb", "SELECT COUNT(*) FROM Contact WHERE SuID = ?", Id))
+        Assert.Equal("Jane@contactson.example", Run("SA.mdb", "SELECT Email FROM Contact WHERE SuID = ? AND Contact = 'Jane'", Id))
+        Assert.Equal("Tom@contactson.example", Run("SA.mdb", "SELECT Email FROM Contact WHERE SuID = ? AND Contact = 'Tom'", Id))
     End Sub
 
     <Fact>
@@ -154,7 +132,7 @@ Public Class SupplierTests
         Dim H = Forms.History
         H.DtpVisitDate.Value = New Date(2026, 1, 5) : H.MtbTime.Text = "10:30" : H.TbTitle.Text = "Stock check" : H.TbDescription.Text = "Counted"
         Answering(Sub() H.BtnSave.PerformClick())
-        Assert.Equal(CLng(Id), Run("SELECT SuID FROM History WHERE Title = 'Stock check'"))
+        Assert.Equal(CLng(Id), Run("SA.mdb", "SELECT SuID FROM History WHERE Title = 'Stock check'"))
         Assert.Equal("Stock check", S.DGVHistory("Title", 0).Value)
 
         Answering(Sub() S.BtnPrint.PerformClick(), DialogResult.Yes)
@@ -259,13 +237,13 @@ Public Class SupplierTests
         Dim S = Opened("1")
         S.CmbTitle.Text = "Ms" : S.CmbFirstName.Text = "Cara" : S.CmbLastName.Text = "Closer"
         Answering(Sub() S.BtnClose.PerformClick(), DialogResult.Yes)
-        Dim Id = CInt(Run("SELECT SUId FROM Supplier WHERE LastName = 'Closer'"))
+        Dim Id = CInt(Run("SA.mdb", "SELECT SUId FROM Supplier WHERE LastName = 'Closer'"))
 
         S = Opened("0", Id)
         S.TbAddress1.Text = "2 Shut Lane" : Raise(S.TbAddress1, "OnKeyUp", Key)
         Answering(Sub() S.BtnClose.PerformClick(), DialogResult.Yes)
-        Assert.Equal(1L, Run("SELECT COUNT(*) FROM Supplier WHERE LastName = 'Closer'"))
-        Assert.Equal("2 Shut Lane", Run("SELECT Address1 FROM Supplier WHERE SUId = ?", Id))
+        Assert.Equal(1L, Run("SA.mdb", "SELECT COUNT(*) FROM Supplier WHERE LastName = 'Closer'"))
+        Assert.Equal("2 Shut Lane", Run("SA.mdb", "SELECT Address1 FROM Supplier WHERE SUId = ?", Id))
     End Sub
 
     <Fact>

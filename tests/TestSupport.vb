@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Reflection
 Imports Microsoft.Win32
 Imports Mono.Data.Sqlite
 
@@ -94,4 +95,55 @@ Public Module TestSupport
         End Try
         Return Seen
     End Function
+
+    ''' <summary>
+    ''' Raises a control's event the way the user's action does (Leave, KeyUp, CellMouseUp …), so
+    ''' the form's own joined handler runs.
+    ''' </summary>
+    Public Sub Raise(C As Object, OnEvent As String, Optional E As EventArgs = Nothing)
+        C.GetType().GetMethod(OnEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(C, {If(E, EventArgs.Empty)})
+    End Sub
+
+    ''' <summary>
+    ''' Runs one statement on a test database (SA.mdb, Reminder.mdb) and returns the first value it
+    ''' reads, if any.
+    ''' </summary>
+    Public Function Run(Db As String, Sql As String, ParamArray Values() As Object) As Object
+        Using Cn As New SqliteConnection("Data Source=" & DataDir & Db)
+            Cn.Open()
+            Using Cmd As SqliteCommand = Cn.CreateCommand()
+                Cmd.CommandText = Sql
+                For Each V In Values : Cmd.Parameters.Add(New SqliteParameter With {.Value = V}) : Next
+                Return Cmd.ExecuteScalar()
+            End Using
+        End Using
+    End Function
 End Module
+
+''' <summary>
+''' A test class whose tests change the settings or the program's globals: after each test they
+''' are put back as they were, as all the tests of a run share them, and Main is hidden again.
+''' </summary>
+Public MustInherit Class ProgramTest
+    Implements IDisposable
+
+    Private ReadOnly SettingsKey As RegistryKey
+    Private ReadOnly SavedValues As Dictionary(Of String, Object)
+    Private ReadOnly SavedGlobals As Dictionary(Of FieldInfo, Object)
+
+    Protected Sub New()
+        Init()
+        SettingsKey = Registry.CurrentUser.OpenSubKey("Software\Alvobex\ServiceAdmin", True)
+        SavedValues = SettingsKey.GetValueNames().ToDictionary(Function(N) N, Function(N) SettingsKey.GetValue(N))
+        SavedGlobals = GetType(Start).GetFields().Where(Function(F) Not F.IsLiteral).ToDictionary(Function(F) F, Function(F) F.GetValue(Nothing))
+    End Sub
+
+    Public Overridable Sub Dispose() Implements IDisposable.Dispose
+        For Each N As String In SettingsKey.GetValueNames()
+            If Not SavedValues.ContainsKey(N) Then SettingsKey.DeleteValue(N)
+        Next
+        For Each V In SavedValues : SettingsKey.SetValue(V.Key, V.Value) : Next
+        For Each G In SavedGlobals : G.Key.SetValue(Nothing, G.Value) : Next
+        Forms.Main.Hide()
+    End Sub
+End Class
