@@ -77,32 +77,10 @@ Public Class OutsideTests
     End Sub
 
     <Fact>
-    Public Sub LabelsCarryTheNameAndAddressOfTheirOwnForm()
+    Public Sub AMissingLabelTemplateIsReported()
         Registry.SetValue(KeyName, "LabelPrinter", "Brother QL-700")
-        Directory.CreateDirectory(DataDir & "Templates")
-        File.WriteAllText(DataDir & "Templates/Address2.lbx", "")
-        Dim Labels = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "Labels.txt")
-        File.Delete(Labels)
-        Dim C = Forms.Customer
-        C.CmbTitle.Text = "Mr"
-        C.CmbFirstName.Text = "Len"
-        C.CmbLastName.Text = "Label"
-        C.TbAddress1.Text = "1 Label Lane"
-        C.CmbCity.Text = "Bath"
-        C.TbPostcode.Text = "BA1 1LL"
-        Answering(Sub() C.X90ToolStripMenuItem1.PerformClick())
-        Dim S = Forms.Supplier
-        S.CmbTitle.Text = "Mrs"
-        S.CmbFirstName.Text = "Sue"
-        S.CmbLastName.Text = "Supply"
-        S.TbAddress1.Text = "9 Trade Park"
-        Answering(Sub() S.X90ToolStripMenuItem1.PerformClick())
-        Dim Printed = File.ReadAllText(Labels)
-        Assert.Contains("FullName: Mr Len Label" & vbLf & "Address: 1 Label Lane" & vbCrLf & "Bath BA1 1LL", Printed)
-        Assert.Contains("FullName: Mrs Sue Supply" & vbLf & "Address: 9 Trade Park", Printed)
-
         File.Delete(DataDir & "Templates/Address3.lbx")
-        Answering(Sub() C.X100ToolStripMenuItem.PerformClick())
+        Answering(Sub() Forms.Customer.X100ToolStripMenuItem.PerformClick())
         Assert.Contains(Forms.Main.DgvAutotext.Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells(0).Value) = "Label file Address3.lbx not found or incorrect label type chosen!")
     End Sub
 

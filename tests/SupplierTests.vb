@@ -208,7 +208,8 @@ Public Class SupplierTests
         File.Delete(Labels)
         Dim S = Opened("0", NewSupplier("Labeller", "Label Co"))
         Answering(Sub() S.X90ToolStripMenuItem.PerformClick())
-        Assert.Contains("Address: Label Co" & vbNewLine & "1 Mill Lane" & vbNewLine & "Bath" & vbNewLine & "Somerset BA1 1LL", File.ReadAllText(Labels))
+        ' The label carries the supplier's own name, and the company above the address.
+        Assert.Contains("FullName: Mr Sam Labeller" & vbLf & "Address: Label Co" & vbNewLine & "1 Mill Lane" & vbNewLine & "Bath" & vbNewLine & "Somerset BA1 1LL", File.ReadAllText(Labels))
     End Sub
 
     <Fact>
