@@ -292,14 +292,15 @@ Partial Public Class Supplier
         Next
     End Sub
 
-    Private Sub DGVHistory_RowHeaderMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles DGVHistory.RowHeaderMouseClick
+    ' The cell mouse events are joined too, as Mono's grid raises no row-header mouse events.
+    Private Sub DGVHistory_RowHeaderMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles DGVHistory.RowHeaderMouseClick, DGVHistory.CellMouseClick
         Dim iRow As Integer = DGVHistory.CurrentRow.Index
         ' This keeps the current row's HistoryId in gl_HistoryID. A double-click on the row header
         ' then opens History.
         gl_HistoryID = DGVHistory.Item("HistoryId", iRow).Value
     End Sub
 
-    Private Sub DGVHistory_RowHeaderMouseDoubleClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles DGVHistory.RowHeaderMouseDoubleClick
+    Private Sub DGVHistory_RowHeaderMouseDoubleClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles DGVHistory.RowHeaderMouseDoubleClick, DGVHistory.CellMouseDoubleClick
         ' This is the same 0 value that CmbTitle_Enter on this form treats as viewing state. It is
         ' set before Show.
         History.TbParameter1.Text = 0

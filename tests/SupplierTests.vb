@@ -124,7 +124,7 @@ Public Class SupplierTests
     End Sub
 
     <Fact>
-    Public Sub Job4_a_visit_is_added_for_the_supplier_shown_printed_and_written_to_the_calendar()
+    Public Sub Job4_a_visit_is_added_for_the_supplier_shown_opened_printed_and_written_to_the_calendar()
         Dim Id = NewSupplier("Historia")
         Dim S = Opened("0", Id)
         S.TabControl1.SelectedTab = S.TPHistory
@@ -134,6 +134,11 @@ Public Class SupplierTests
         Answering(Sub() H.BtnSave.PerformClick())
         Assert.Equal(CLng(Id), Run("SA.mdb", "SELECT SuID FROM History WHERE Title = 'Stock check'"))
         Assert.Equal("Stock check", S.DGVHistory("Title", 0).Value)
+        Dim Cell As New DataGridViewCellMouseEventArgs(0, 0, 1, 1, New MouseEventArgs(MouseButtons.Left, 2, 1, 1, 0))
+        Raise(S.DGVHistory, "OnCellMouseClick", Cell)
+        Raise(S.DGVHistory, "OnCellMouseDoubleClick", Cell)
+        Assert.Equal("Counted", Forms.History.TbDescription.Text)
+        Forms.History.BtnClose.PerformClick()
 
         Answering(Sub() S.BtnPrint.PerformClick(), DialogResult.Yes)
         Dim Pd As Drawing.Printing.PrintDocument = GetType(Supplier).GetField("_Pd", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(S)
