@@ -203,11 +203,11 @@ Partial Public Class Invoice
 
     ''' <summary>
     ''' Slots of mInvTotals: 0 VAT content, 1 subtotal, 2 Other, 3 total, 4 Payments, 5 balance.
-    ''' Prices include VAT at the registry's VATRate (0, 20 or a typed rate), so the VAT content is
-    ''' total × rate / (100 + rate).
+    ''' Prices include VAT at the registry's VATRate (0, 20 or a typed rate; 20 when missing, as
+    ''' Options shows), so the VAT content is total × rate / (100 + rate).
     ''' </summary>
     Friend Sub InvTotalsDisplay()
-        Dim Rate As Decimal = CDec(Val(My.Computer.Registry.GetValue(c_STRKEYNAME, "VATRate", 0) & ""))
+        Dim Rate As Decimal = CDec(Val(My.Computer.Registry.GetValue(c_STRKEYNAME, "VATRate", "20") & ""))
         mInvTotals(3) = mInvTotals(1) + mInvTotals(2)
         mInvTotals(5) = mInvTotals(3) - mInvTotals(4)
         mInvTotals(0) = Math.Round(mInvTotals(3) * Rate / (100 + Rate), 2)

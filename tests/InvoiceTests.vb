@@ -285,8 +285,12 @@ Public Class InvoiceTests
         gl_CUId = NewCustomer("Vatman", "Rates Ltd")
         Fire(Forms.Customer, "BtnInvoiceAdd_Click")
         Dim F As Invoice = Forms.Invoice
-        For Each VAT In {New Object() {0, "£0.00"}, New Object() {"17.5", "£7.00"}, New Object() {20, "£7.83"}}
-            Registry.SetValue(KeyName, "VATRate", VAT(0))
+        For Each VAT In {New Object() {0, "£0.00"}, New Object() {"17.5", "£7.00"}, New Object() {20, "£7.83"}, New Object() {Nothing, "£7.83"}}
+            If VAT(0) Is Nothing Then
+                Registry.CurrentUser.OpenSubKey("Software\Alvobex\ServiceAdmin", True).DeleteValue("VATRate", False)
+            Else
+                Registry.SetValue(KeyName, "VATRate", VAT(0))
+            End If
             F.TbOther.Text = "£47.00" : Raise(F.TbOther, "OnLeave")
             Assert.Equal(VAT(1), F.TbVATTotal.Text)
         Next
