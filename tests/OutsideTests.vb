@@ -97,7 +97,9 @@ Public Class OutsideTests
         gs_UBuildSource = "http://localhost:8357/Download/UChangeList.txt"
         gs_UFileSource = "http://localhost:8357/Download/UpDater.exe"
         gs_AppPath = DataDir
-        ' No server answering: Main opens with no message and no update form.
+        ' No server answering: Main opens with no message and no update form. A message left open
+        ' by an earlier test would count down into the new Main's empty queue, so it goes first.
+        Forms.Message.Dispose()
         Forms.Main.Dispose()
         Assert.Empty(Answering(Sub() Forms.Main.Show()))
         Assert.False(Forms.GetUpdate.Visible)
