@@ -55,13 +55,17 @@ Public Class ClsCalendar
         ' A Nothing date is 1 Jan 0001, so omitting MaxDate sends no upper bound.
         If Not MaxDate = Nothing Then events.TimeMax = MaxDate
 
-        Using events_enumerator = events.Execute.Items.GetEnumerator()
-            While events_enumerator.MoveNext()
-                Dim this_event = events_enumerator.Current
-                ' Appends without clearing, so events from earlier calls stay.
-                CalEvents.Add(this_event)
-            End While
-        End Using
+        Do
+            Dim events_page = events.Execute()
+            Using events_enumerator = events_page.Items.GetEnumerator()
+                While events_enumerator.MoveNext()
+                    Dim this_event = events_enumerator.Current
+                    ' Appends without clearing, so events from earlier calls stay.
+                    CalEvents.Add(this_event)
+                End While
+            End Using
+            events.PageToken = events_page.NextPageToken
+        Loop While events.PageToken IsNot Nothing
 
     End Sub
 
@@ -99,7 +103,7 @@ Public Class ClsCalendar
         newEndCal.DateTime = newEnd
         event1.Start = newStart
         event1.End = newEndCal
-        event1.Id = Guid.NewGuid().ToString()
+        event1.Id = Guid.NewGuid().ToString("N")
         event1.Description = Message
         Service.Events.Insert(event1, "primary").Execute()
     End Sub

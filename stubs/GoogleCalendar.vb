@@ -83,6 +83,7 @@ Namespace Global.Google.Apis.Calendar.v3.Data
 
     Public Class Events
         Public Property Items As IList(Of [Event])
+        Public Property NextPageToken As String
     End Class
 
     Public Class CalendarListEntry
@@ -154,8 +155,10 @@ Namespace Global.Google.Apis.Calendar.v3
             Friend CalendarId As String
             Public Property TimeMin As Global.System.DateTime?
             Public Property TimeMax As Global.System.DateTime?
+            Public Property PageToken As String
 
-            ' Lists the events that end after TimeMin and start before TimeMax.
+            ' Lists the events that end after TimeMin and start before TimeMax, all in one page, so
+            ' NextPageToken stays Nothing.
             Public Function Execute() As Data.Events
                 Return New Data.Events With {.Items = Owner.Load(CalendarId).Where(
                     Function(ev) (TimeMin Is Nothing OrElse ev.End.DateTime.Value > TimeMin.Value) AndAlso (TimeMax Is Nothing OrElse ev.Start.DateTime.Value < TimeMax.Value)).ToList()}
