@@ -194,6 +194,7 @@ Partial Public Class Customer
             CmbLastName.Text = ""
             TbAutoRef.Text = ""
             TbCentreRef.Text = ""
+            TbEmail.Text = ""
             TbAddress1.Text = ""
             TbAddress2.Text = ""
             TbAddress3.Text = ""
@@ -215,9 +216,9 @@ Partial Public Class Customer
                 gl_CUId = (.Rows(0).Item("CUId") & "")
                 CmbTitle.Text = (.Rows(0).Item("Title") & "")
                 CmbFirstName.Text = (.Rows(0).Item("FirstName") & "")
-                ' CStr runs before the & "", so a null LastName raises an error here. GetQuote
+                ' A null LastName becomes "" before CStr runs. GetQuote
                 ' pairs with the SetQuote used when saving; change both together.
-                CmbLastName.Text = (GetQuote(CStr(.Rows(0).Item("LastName"))) & "")
+                CmbLastName.Text = (GetQuote(CStr(.Rows(0).Item("LastName") & "")) & "")
                 TbAutoRef.Text = "ARef" & .Rows(0).Item("CUId")
                 TbCentreRef.Text = .Rows(0).Item("OurRef") & ""
                 TbEmail.Text = .Rows(0).Item("Email") & ""
@@ -242,6 +243,7 @@ Partial Public Class Customer
                     DtpLastContact.CustomFormat = " "
                     DtpLastContact.Format = DateTimePickerFormat.Custom
                 Else
+                    DtpLastContact.CustomFormat = "dd/MM/yyyy"
                     DtpLastContact.Value = CDate(.Rows(0).Item("DateLastContact"))
                 End If
 
@@ -253,6 +255,8 @@ Partial Public Class Customer
                 CbStop.Checked = CBool(.Rows(0).Item("Stop"))
                 If CbStop.Checked Then
                     CbStop.BackColor = Color.Red
+                Else
+                    CbStop.ResetBackColor()
                 End If
 
                 'Fields for comparisons
@@ -328,7 +332,7 @@ Partial Public Class Customer
             ' Registry.GetValue returns the "" default when the UserID value is missing under this
             ' key.
             datarow("CreatedBy") = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Alvobex\ServiceAdmin", "UserID", "")
-            If IsDate(DtpLastContact.Value) Then
+            If DtpLastContact.CustomFormat <> " " Then
                 ' Drops the time by keeping the first 10 characters and parsing them back, e.g.
                 ' 07/09/2009 14:30:00 is stored as 07/09/2009 00:00:00.
                 datarow("DateLastContact") = Convert.ToDateTime(Strings.Left(CStr(DtpLastContact.Value), 10))
@@ -432,7 +436,7 @@ Partial Public Class Customer
                 .Rows(0).Item("Email") = TbEmail.Text & ""
                 .Rows(0).Item("CNotes") = TbNotes.Text & ""
 
-                If IsDate(DtpLastContact.Value) Then
+                If DtpLastContact.CustomFormat <> " " Then
                     .Rows(0).Item("DateLastContact") = Convert.ToDateTime(Strings.Left(CStr(DtpLastContact.Value), 10))
                 End If
 
@@ -472,9 +476,9 @@ Partial Public Class Customer
                     ' bytes gives 1.5, shown as "2 kb", and 2560 gives 2.5, also shown as "2 kb".
                     sFs = Math.Round((fInfo.Length / 1024)).ToString & " kb"
                     Dim mRow As DataRow = mTbl.NewRow
-                    ' Keeps the date part of the "g" format text. The column is a string, so the
-                    ' sort below compares text, e.g. "01/02/2020" sorts before "02/01/2019".
-                    mRow("Filedate") = Strings.Left(fInfo.LastWriteTime.ToString("g"), 10)
+                    ' Keeps the date part of the last write time. The column holds dates, so the
+                    ' sort below is chronological.
+                    mRow("Filedate") = fInfo.LastWriteTime.Date
                     mRow("Filename") = fInfo.Name
                     mRow("Filesize") = sFs
                     mTbl.Rows.Add(mRow)
@@ -505,7 +509,7 @@ Partial Public Class Customer
         ' those errors and runs on to the width settings.
         On Error Resume Next
 
-        mCol1.DataType = Type.GetType("System.String")
+        mCol1.DataType = Type.GetType("System.DateTime")
         mCol1.ColumnName = "Filedate"
         mCol1.Caption = "File date"
         mCol1.ReadOnly = True
@@ -525,6 +529,7 @@ Partial Public Class Customer
 
         DGVDocs.DataSource = mTbl
         DGVDocs.Columns("Filedate").Width = 90
+        DGVDocs.Columns("Filedate").DefaultCellStyle.Format = "d"
         DGVDocs.Columns("Filename").Width = 320
         DGVDocs.Columns("Filesize").Width = 60
 
