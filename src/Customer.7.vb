@@ -96,7 +96,7 @@ Partial Public Class Customer
     End Sub
 
     Private Sub CmbLastName_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles CmbLastName.KeyUp
-        If m_Editstate = 0 Then
+        If m_Editstate = 0 And e.KeyCode <> Keys.Enter Then
             SetMode(11)
         End If
     End Sub
@@ -182,9 +182,10 @@ Partial Public Class Customer
 
     Private Sub DGVDocs_DoubleClick(ByVal sender As Object, e As EventArgs) Handles DGVDocs.DoubleClick
         ' Cells(1) holds the file name relative to TbDocsPath.
-        Dim lc_Uri As String = TbDocsPath.Text & "\" & DGVDocs.CurrentRow.Cells(1).Value
+        Dim lc_Uri As String
 
-        If DGVDocs.SelectedCells.Count <> 0 Then
+        If DGVDocs.SelectedCells.Count <> 0 AndAlso DGVDocs.CurrentRow IsNot Nothing Then
+            lc_Uri = TbDocsPath.Text & "\" & DGVDocs.CurrentRow.Cells(1).Value
             If TbDocsPath.Text <> Nothing Then
                 Try
                     System.Diagnostics.Process.Start(lc_Uri)
@@ -395,6 +396,7 @@ ExitHere:
         Dim lc_Selectedcustomer As String
         Dim lnPosition As Integer
 
+        If LbDuplicate.SelectedItem Is Nothing Then Exit Sub
         lc_Selectedcustomer = LbDuplicate.SelectedItem
         ' Items are read as text ending in "(id)". For "Smith, J (123)", dropping the last
         ' character gives "Smith, J (123", the first "(" is at index 9, and the 3 characters after
