@@ -429,6 +429,7 @@ Partial Public Class Customer
         ' The column table always starts at a fixed y of 125, whatever offsety has reached. Moving
         ' the logo or header block means changing this value as well.
         y = 125                                     'Comes from end of above region
+        f.Dispose()
         f = New Font("Courier New", 12, FontStyle.Bold)
         For Each ch In Me.ListView1.Columns()
             ' Calculate the Y offset
@@ -458,6 +459,7 @@ Partial Public Class Customer
         Next
 
         ' Set a font for the items
+        f.Dispose()
         f = New Font("Courier New", 12, FontStyle.Regular)
         ' Set the Y offset to a value which includes also a blank line between the
         ' Header and the items
@@ -473,7 +475,7 @@ Partial Public Class Customer
             ' so the next PrintPage call continues the item loop from there, and HasMorePages asks
             ' the printer for another page.
             If (y + h + h) > e.PageBounds.Height Then
-                CurrRow = n - 1
+                CurrRow = n
                 e.HasMorePages = True
                 Exit For
             End If
@@ -510,9 +512,11 @@ Partial Public Class Customer
         Dim Slines As Integer
         ' Set a font for the items
         s = 10
+        MyFont.Dispose()
         MyFont = New Font("Courier New", 12, FontStyle.Bold)
         e.Graphics.DrawString("Title", MyFont, Brushes.Black, s, y)
         ' Set a font for the items
+        MyFont.Dispose()
         MyFont = New Font("Courier New", 10, FontStyle.Regular)
         y = y + 20
         s = 500
@@ -527,12 +531,14 @@ Partial Public Class Customer
         s = 10
         y = y + 20
         ' Set a font for the items
+        MyFont.Dispose()
         MyFont = New Font("Courier New", 12, FontStyle.Bold)
         e.Graphics.DrawString("Description", MyFont, Brushes.Black, s, y)
         ' Set a font for the items
+        MyFont.Dispose()
         MyFont = New Font("Courier New", 10, FontStyle.Regular)
         y = y + 30
-        txt = Me.DGVHistory.Item("Description", Me.DGVHistory.CurrentRow.Index).Value
+        txt = Me.DGVHistory.Item("Description", Me.DGVHistory.CurrentRow.Index).Value & ""
         e.Graphics.DrawString(txt, MyFont, Brushes.Black, 1, y)
         Slines = GetCharCount(txt, vbLf)
         ' The description's height is estimated from its line breaks. For example, 2 breaks move y
@@ -545,12 +551,14 @@ Partial Public Class Customer
         s = 10
         y = y + 20
         ' Set a font for the items
+        MyFont.Dispose()
         MyFont = New Font("Courier New", 12, FontStyle.Bold)
         e.Graphics.DrawString("History List (Last 3)", MyFont, Brushes.Black, s, y)
 
         'Limit to last 3 entries
         If histrowcount > 3 Then histrowcount = 3
 
+        MyFont.Dispose()
         MyFont = New Font("Courier New", 10, FontStyle.Regular)
 
         If histrowcount = 0 Then
@@ -569,7 +577,7 @@ Partial Public Class Customer
                 Slines = GetCharCount(txt, vbNewLine)
                 ' Each listed visit takes 20 plus 20 per line break in its description.
                 y = y + 20 + (Slines * 20)
-                If y + 200 > e.PageBounds.Height Then e.HasMorePages = True
+                If y + 200 > e.PageBounds.Height Then Exit For
             Next
         End If
 
@@ -578,9 +586,11 @@ Partial Public Class Customer
 
         Else
             y = y + 20
+            MyFont.Dispose()
             MyFont = New Font("Courier New", 12, FontStyle.Bold)
             e.Graphics.DrawString("Notes", MyFont, Brushes.Black, s, y)
             y = y + 18
+            MyFont.Dispose()
             MyFont = New Font("Courier New", 12, FontStyle.Regular)
             If Len(TbNotes.Text) > 0 Then
                 e.Graphics.DrawString(TbNotes.Text, MyFont, Brushes.Black, 1, y)
@@ -589,8 +599,10 @@ Partial Public Class Customer
             End If
 
             y = y + 40
+            MyFont.Dispose()
             MyFont = New Font("Courier New", 12, FontStyle.Bold)
             e.Graphics.DrawString("Further actions", MyFont, Brushes.Black, s, y)
+            MyFont.Dispose()
             MyFont = New Font("Courier New", 12, FontStyle.Regular)
             ' The extra workshop/status line is printed only for one specific gs_User value.
             If gs_User = "Morgan" Then
@@ -602,8 +614,10 @@ Partial Public Class Customer
             y = y + 40
             e.Graphics.DrawLine(Pens.Black, 0, y, e.PageBounds.Width, y)
             y = y + 20
+            MyFont.Dispose()
             MyFont = New Font("Courier New", 12, FontStyle.Bold)
             e.Graphics.DrawString("Work carried out", MyFont, Brushes.Black, s, y)
+            MyFont.Dispose()
             MyFont = New Font("Courier New", 12, FontStyle.Regular)
             y = y + 20
             For nl = 1 To 2
@@ -612,8 +626,11 @@ Partial Public Class Customer
             Next
         End If
         y = y + 40
+        MyFont.Dispose()
         MyFont = New Font("Courier New", 9, FontStyle.Bold)
         e.Graphics.DrawString("Printed by ServiceAdmin software (www.software-vendor.example)", MyFont, Brushes.Blue, s, y)
+        MyFont.Dispose()
+        f.Dispose()
 
     End Sub
 
