@@ -504,13 +504,13 @@ Public Class CustomerFind
             CustomerRef.CUId = DgvCustomer.Item(0, rowNum).Value
             gl_CUId = DgvCustomer.Item(0, rowNum).Value
 
-            CustomerRef.Title = DgvCustomer.Item(1, rowNum).Value & ""
-            CustomerRef.FirstName = DgvCustomer.Item(2, rowNum).Value & ""
-            CustomerRef.LastName = DgvCustomer.Item(3, rowNum).Value & ""
+            CustomerRef.Title = ""
+            CustomerRef.FirstName = DgvCustomer.Item(1, rowNum).Value & ""
+            CustomerRef.LastName = DgvCustomer.Item(2, rowNum).Value & ""
 
-            SetRef(1, DgvCustomer.Item(1, rowNum).Value)
-            SetRef(2, DgvCustomer.Item(2, rowNum).Value)
-            SetRef(3, DgvCustomer.Item(3, rowNum).Value)
+            SetRef(1, CustomerRef.Title)
+            SetRef(2, DgvCustomer.Item(1, rowNum).Value)
+            SetRef(3, DgvCustomer.Item(2, rowNum).Value)
 
             lsDataError = "Load lblCurrentRecord.text"
             lblCurrentRecord.Text = "Current Customer: " & GetRef(3) & ", " & GetRef(2)
