@@ -128,11 +128,13 @@ Public Class Diary
                         ' Trim returns a String, so a DBNull in any of these four columns fails
                         ' the conversion here. DateUpdated is converted back to Date for the
                         ' parameter.
-                        FlexWrite(Trim(.Rows(FlexRow).Item("DateAppt")), _
-                                  Trim(.Rows(FlexRow).Item("TimeAppt")), _
-                                  Trim(.Rows(FlexRow).Item("Person")), _
-                                  Trim(.Rows(FlexRow).Item("DateUpdated")), _
-                                  FlexItem, dgvReport)
+                        If FlexRow > 0 Then
+                            FlexWrite(Trim(.Rows(FlexRow - 1).Item("DateAppt")), _
+                                      Trim(.Rows(FlexRow - 1).Item("TimeAppt")), _
+                                      Trim(.Rows(FlexRow - 1).Item("Person")), _
+                                      Trim(.Rows(FlexRow - 1).Item("DateUpdated")), _
+                                      FlexItem, dgvReport)
+                        End If
                         FlexItem = 1
                         FlexDate = Trim(dtResults.Rows(FlexRow)("DateAppt").ToString)
                         FlexPerson = Trim(dtResults.Rows(FlexRow)("Person").ToString)
