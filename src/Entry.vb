@@ -146,6 +146,7 @@ Public Class Entry
             Return (True)
 
 Err:
+            On Error GoTo -1
             If MsgBox("Current datafile (" & gs_DataPath & gs_DBName & ") was moved or removed -" & vbCrLf &
                             "Please reselect to continue.", MsgBoxStyle.OkCancel, "Can't open datafile") <> MsgBoxResult.Ok Then Exit While
             ChooseDBase()
@@ -193,9 +194,12 @@ Err:
                 If MsgBox("Current datafile (" & gs_DataPath + gs_DBName & ") was moved or removed." & vbCrLf &
                    "Please reselect to continue.", MsgBoxStyle.OkCancel, "Can't open datafile") = MsgBoxResult.Ok Then
                     ChooseDBase()
+                    My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Alvobex\ServiceAdmin", "UserID", TBUserID.Text)
+                    UserRef.UserID = TBUserID.Text
+                    gs_User = TBUserID.Text
+                    Main.Show()
+                    Me.Close()
                 End If
-                Main.Show()
-                Me.Close()
             End If
         End If
 
