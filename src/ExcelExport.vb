@@ -11,6 +11,7 @@ Public Class ExcelExport
     Private Sub ExcelExport_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error GoTo L0
         chkHeaderRow.Checked = My.Settings.WriteHeaderRow
+        WriteLogFile(Now & "  Export to Excel Form loaded successfully", 2, 0)
 
         Exit Sub
 L0:
@@ -88,9 +89,8 @@ L0:
         If System.IO.File.Exists(ltRootFolder) Then
             If MsgBox(ltRootFolder & " already exists - overwrite?", MsgBoxStyle.YesNo, "Question") = vbYes Then
                 If (HasAccess(ltRootFolder) = True) Then
-                    ' The existing file is deleted now so the later SaveAs never meets a file
+                    ' The existing file is deleted just before SaveAs, so SaveAs never meets a file
                     ' already at this path.
-                    System.IO.File.Delete(ltRootFolder)
                     Return ltRootFolder
                 Else
                     AutohideMsg("Target file exists and is locked - Is it open?" & vbCrLf & "Please fix and retry.", 0)
@@ -233,6 +233,7 @@ L0:
             End If            '================================================================================================================
         End If
 
+        If System.IO.File.Exists(eFilePath) Then System.IO.File.Delete(eFilePath)
         objWBk.SaveAs(eFilePath)
         ' The second collect-and-wait pass frees wrappers whose finalizers ran during the first,
         ' so the Excel process can exit.
