@@ -24,6 +24,7 @@ Public Class GetUpdate
 #Region "Download Functions"
 
   Private Sub Client_DownloadCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs)
+    DirectCast(sender, WebClient).Dispose()
     If e.Cancelled OrElse e.Error IsNot Nothing Then
       LblStatus.Text = "Download Failed"
       BtnStartDownload.Enabled = True
@@ -41,6 +42,7 @@ Public Class GetUpdate
   Private Sub Client_ProgressChanged(ByVal sender As Object, ByVal e As System.Net.DownloadProgressChangedEventArgs)
     Dim bytesIn As Double = Double.Parse(e.BytesReceived.ToString())
     Dim totalBytes As Double = Double.Parse(e.TotalBytesToReceive.ToString())
+    If totalBytes <= 0 Then Return
     Dim percentage As Double = bytesIn / totalBytes * 100
     LblProgress.Text = Int(percentage) & "%"
     ProgressBar.Value = Int32.Parse(Math.Truncate(percentage).ToString())
