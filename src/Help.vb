@@ -171,10 +171,12 @@ Public Class Help
                 Case "M1"
                     ' This centres the form in its parent's client area. For example, an 800x600
                     ' parent and a 250x120 form give (275, 240).
-                    Dim Ex As Integer = Me.Parent.ClientRectangle.Width / 2 - Me.Width / 2
-                    Dim Ey As Integer = Me.Parent.ClientRectangle.Height / 2 - Me.Height / 2
+                    If Me.Parent IsNot Nothing Then
+                        Dim Ex As Integer = Me.Parent.ClientRectangle.Width / 2 - Me.Width / 2
+                        Dim Ey As Integer = Me.Parent.ClientRectangle.Height / 2 - Me.Height / 2
 
-                    Me.Location = New Point(Ex, Ey)
+                        Me.Location = New Point(Ex, Ey)
+                    End If
                     Return "This Help Form"
             End Select
             Return ""
