@@ -215,7 +215,7 @@ Public Class InvoiceFind
         ' Get the selected row and leave the control
         ' flag row alone
         If DgvInvoice.Rows.Count > 0 Then
-            On Error Resume Next
+            Try
             Dim li_RowIndex As Integer = 0
             li_RowIndex = DgvInvoice.CurrentRow.Index
 
@@ -251,6 +251,10 @@ Public Class InvoiceFind
             Customer.MdiParent = Main
             Customer.BringToFront()
             Customer.Show()
+            Catch
+                WriteLogFile(CurrentStep & _
+                    " error in OpenCustomerForm/InvoiceFindForm", 2, 1)
+            End Try
         Else
             CurrentStep = "No Customer record found"
             MsgBox("Error - no customer record selected")
