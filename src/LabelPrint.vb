@@ -5,7 +5,7 @@ Module LabelPrint
     Public Sub BrotherPrint(ByVal LabelAddress As String, Optional ByVal LabelName As String = Nothing)
         'Assumes label has only two lines: salutation and address
 
-        Dim LabelPrinter As String = CStr(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Alvobex\ServiceAdmin", "LabelPrinter", ""))
+        Dim LabelPrinter As String = CStr(If(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Alvobex\ServiceAdmin", "LabelPrinter", ""), ""))
         ' The check is case-sensitive, so only printer names containing "Brother" in that exact
         ' case are used.
         If LabelPrinter.Contains("Brother") Then
