@@ -11,7 +11,7 @@ Public Class MainSelect1
     Private Sub MainSelect1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.Left = MainSelect.Button1.Right
         gb_DBaseNotOpenYet = False
-        Dim localTip As New ToolTip
+        Dim localTip As ToolTip = ToolTip1
         localTip.AutoPopDelay = 5000
         localTip.InitialDelay = 1000
         localTip.ReshowDelay = 500
@@ -232,6 +232,8 @@ Public Class MainSelect1
     ''' </summary>
     Private Sub TbParameter1_TextChanged(sender As Object, e As EventArgs) Handles TbParameter1.TextChanged
         Dim MyAssembly As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly()
+        Dim oldImage1 As Image = Button1.Image
+        Dim oldImage2 As Image = Button2.Image
         If TbParameter1.Text = 1 Then
             Button1.Image = Image.FromStream(MyAssembly.GetManifestResourceStream(Me.GetType(), "Find.png"))
             Button2.Image = Image.FromStream(MyAssembly.GetManifestResourceStream(Me.GetType(), "Add.png"))
@@ -247,5 +249,7 @@ Public Class MainSelect1
             Button1.Image = Image.FromStream(MyAssembly.GetManifestResourceStream(Me.GetType(), "Password.png"))
             Button2.Image = Image.FromStream(MyAssembly.GetManifestResourceStream(Me.GetType(), "Diary.png"))
         End If
+        If oldImage1 IsNot Nothing AndAlso oldImage1 IsNot Button1.Image Then oldImage1.Dispose()
+        If oldImage2 IsNot Nothing AndAlso oldImage2 IsNot Button2.Image Then oldImage2.Dispose()
     End Sub
 End Class
