@@ -362,11 +362,12 @@ Partial Public Class Options
     End Sub
 
     ''' <summary>
-    ''' The folder is saved at once. gs_CFName is not updated here.
+    ''' The folder is saved at once and gs_CFName is updated to match.
     ''' </summary>
     Private Sub BtnChooseClient_Click(sender As Object, e As EventArgs) Handles BtnChooseClient.Click
         If FolderBrowserDialog1.ShowDialog() = DialogResult.OK Then
             TbClient.Text = FolderBrowserDialog1.SelectedPath
+            gs_CFName = TbClient.Text
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Alvobex\ServiceAdmin", "CFName", TbClient.Text)
         End If
     End Sub
