@@ -262,13 +262,14 @@ Public Class PartFind
 
     Private Sub DgvParts_ColumnHeaderMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles DgvParts.ColumnHeaderMouseClick
         For l_Row As Integer = 0 To DgvParts.Rows.Count - 1                '   Goes through "rows" looking for insufficient stock      
-            ' Columns are read by position, 3 as StockMin and 4 as StockNow, matching the filtered
-            ' select list; with the show-all query the positions follow the table's own column
-            ' order.
-            If DgvParts.Rows(l_Row).Cells(4).Value < DgvParts.Rows(l_Row).Cells(3).Value Then                                          '   Check if stock less than min stock
+            ' Columns are read by name, StockMin and StockNow, and coloured with the same scheme
+            ' as DgvParts_DataBindingComplete.
+            If DgvParts.Rows(l_Row).Cells("StockNow").Value = 0 Then                                          '   Zero stock
                 DgvParts.Rows(l_Row).DefaultCellStyle.BackColor = Color.Red
-            ElseIf DgvParts.Rows(l_Row).Cells(4).Value = DgvParts.Rows(l_Row).Cells(3).Value Then
-                DgvParts.Rows(l_Row).DefaultCellStyle.BackColor = Color.LightPink
+            ElseIf DgvParts.Rows(l_Row).Cells("StockNow").Value < DgvParts.Rows(l_Row).Cells("StockMin").Value Then   '   Check if stock less than min stock
+                DgvParts.Rows(l_Row).DefaultCellStyle.BackColor = Color.Orange
+            ElseIf DgvParts.Rows(l_Row).Cells("StockNow").Value = DgvParts.Rows(l_Row).Cells("StockMin").Value Then
+                DgvParts.Rows(l_Row).DefaultCellStyle.BackColor = Color.Yellow
             Else
                 DgvParts.Rows(l_Row).DefaultCellStyle.BackColor = Color.PaleGreen
             End If
