@@ -74,6 +74,7 @@ Public Class ReportDisability
         System.Windows.Forms.Application.DoEvents()
 
         blnUpdatingGrid = True
+        Try
 
         Dim oRS As New DataTable
         Dim I As Integer = 0
@@ -168,6 +169,9 @@ Public Class ReportDisability
 
             lblStatus.Text = " Results complete - " & oRS.Rows.Count & " records found."
 
+        Else
+            dgvReport.Rows.Clear()
+            lblStatus.Text = " Results complete - 0 records found."
         End If
 
         Me.Refresh()
@@ -177,7 +181,9 @@ Public Class ReportDisability
 
         ' Numbering runs after all groups are written, so rows read 1..n in grid order.
         NumberGrid(dgvReport)
+        Finally
         blnUpdatingGrid = False
+        End Try
         System.Windows.Forms.Application.DoEvents()
 
     End Sub
