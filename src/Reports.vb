@@ -80,7 +80,7 @@ Public Class Reports
 
 #End Region
 
-    Private Sub GbClose_MouseMove(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles GbClose.MouseMove
+    Private Sub GbClose_MouseMove(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles GbClose.MouseMove, GbReport.MouseMove
 
         MainSelect1.Hide()
 
