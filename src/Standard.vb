@@ -465,7 +465,7 @@ Module Standard
         ' against "False", not the Boolean.
         If CharToCheck > "@" And CharToCheck < "[" Then Return "Capital"
         If CharToCheck > "`" And CharToCheck < "{" Then Return "Lower"
-        If InStr(CharToCheck, Extras) <> Nothing Then Return "InString"
+        If InStr(Extras, CharToCheck) <> 0 Then Return "InString"
         Return "False"
     End Function
     '**
@@ -478,7 +478,7 @@ Module Standard
         If CharToCheck > "`" And CharToCheck < "{" Then Return "Lower"
         ' '/' and ':' bracket the digits 0-9.
         If CharToCheck > "/" And CharToCheck < ":" Then Return "Numeric"
-        If InStr(CharToCheck, Extras) <> Nothing Then Return "InString"
+        If InStr(Extras, CharToCheck) <> 0 Then Return "InString"
         Return "False"
     End Function
 
@@ -498,6 +498,13 @@ Module Standard
         Dim FindThisDate As String = Format(DateToCheck, "yyyyMMdd")
         Try
             Dim SQLString As String = "SELECT * FROM Holiday WHERE [HolidayDate] = '" & FindThisDate & "'"
+            Using DBConnection As New OleDbConnection(gs_Connection)
+                DBConnection.Open()
+                Using DA As New OleDbDataAdapter(SQLString, DBConnection)
+                    DA.Fill(DT)
+                End Using
+                DBConnection.Close()
+            End Using
             If DT.Rows.Count = 0 Then
                 Return False
             End If
@@ -534,11 +541,11 @@ Module Standard
     '** Returns true if this is a number or has at most one set of numbers separated by a space.
     Public Function IsNumeric2(Input As String) As Boolean
         If String.IsNullOrWhiteSpace(Input) Then Return False
-        If IsNumeric(Input) Then Return True
+        If Microsoft.VisualBasic.Information.IsNumeric(Input) Then Return True
         Dim nums() As String = Input.Split(" "c)
         ' "1 2 3" and a double space both split into other than two parts and fail.
         If Not nums.Length = 2 Then Return False
-        Return IsNumeric(nums(0)) AndAlso IsNumeric(nums(1))
+        Return Microsoft.VisualBasic.Information.IsNumeric(nums(0)) AndAlso Microsoft.VisualBasic.Information.IsNumeric(nums(1))
     End Function
 
     Public Function IsProcessRunning(ByVal sProcessName As String) As Boolean
@@ -644,9 +651,10 @@ Module Standard
 
     Public Function ReadTextFile(Filename As String)
         Try
-            Dim ReadStream As StreamReader = File.OpenText(Filename)
-            Dim Answer As String = ReadStream.ReadToEnd()
-            Return Answer
+            Using ReadStream As StreamReader = File.OpenText(Filename)
+                Dim Answer As String = ReadStream.ReadToEnd()
+                Return Answer
+            End Using
         Catch
             ' A missing or unreadable file shows a message and returns an empty string.
             MsgBox("Error occurred in ReadTextFile - Probable missing file")
@@ -684,7 +692,7 @@ Module Standard
     '**
     Public Sub SaveHolidayDate(DateToAdd As Date)
         Dim DT As DataTable = New DataTable
-        Dim FindThisDate As String = Format(DateToAdd, "ThenyyyyMMdd")
+        Dim FindThisDate As String = Format(DateToAdd, "yyyyMMdd")
         Dim nTemp As Integer = 1
         Try
             Dim SQLString As String = "SELECT * FROM Holiday WHERE [HolidayDate] = '" & FindThisDate & "'"
@@ -725,9 +733,11 @@ Module Standard
         smtp.EnableSsl = True
         I = 1
         smtp.Send(newMail)
+        newMail.Dispose()
         MessageBox.Show("Error encountered - error log sent to Alvobex successfully")
         Exit Sub
 Oops:
+        If newMail IsNot Nothing Then newMail.Dispose()
         If I = 0 Then
             MessageBox.Show("Please send error log file (" & LogFile & ") to Dana")
         Else
