@@ -68,7 +68,7 @@ Public Class Statement
         ' ? marks: CuId, then start date, then end date.
         m_DA.SelectCommand.Parameters.Add("@CuId", OleDbType.Integer).Value = gl_CUId
         If Mode <> 1 Then
-            m_DA.SelectCommand.Parameters.Add("@StartDate", OleDbType.Date).Value = DtpStartDate.Value
+            m_DA.SelectCommand.Parameters.Add("@StartDate", OleDbType.Date).Value = DtpStartDate.Value.Date
             m_DA.SelectCommand.Parameters.Add("@EndDate", OleDbType.Date).Value = DtpEndDate.Value
         End If
         m_DA.Fill(m_DS, "Invoice")
