@@ -74,7 +74,7 @@ Module Update
             Dim ex As Exception
             Try
                 objCmd.ExecuteNonQuery()
-                ChangeVersion()
+                RecordVersion(102)
             Catch ex
                 Exit Try
             End Try
@@ -97,7 +97,7 @@ Module Update
                 objCmd.ExecuteNonQuery()
                 objCmd.CommandText = "ALTER TABLE Contact ADD DifferentAddress Bit;"
                 objCmd.ExecuteNonQuery()
-                ChangeVersion()
+                RecordVersion(103)
             Catch ex
                 Exit Try
             End Try
@@ -110,14 +110,17 @@ Module Update
     ''' </summary>
     Private Sub Add104Fields()
         Dim objConn As New OleDb.OleDbConnection(gs_Connection)
+        Try
         objConn.Open()
         Using objCmd As New OleDb.OleDbCommand
             objCmd.Connection = objConn
             objCmd.CommandText = "CREATE TABLE History ([CuID] INTEGER, [HistoryID] COUNTER PRIMARY KEY, [VisitDate] DATE,  [Type] TEXT(50),  [Title] TEXT(100), [Description] TEXT(255))"
             objCmd.ExecuteNonQuery()
-            ChangeVersion()
+            RecordVersion(104)
         End Using
+        Finally
         If Not objConn Is Nothing Then objConn.Dispose()
+        End Try
     End Sub
     Private Sub Add105Fields()
         Dim objConn As New OleDb.OleDbConnection(gs_Connection)
@@ -131,7 +134,7 @@ Module Update
             objCmd.ExecuteNonQuery()
             objCmd.CommandText = "ALTER TABLE Invoice ADD COLUMN Comments TEXT(255);"
             objCmd.ExecuteNonQuery()
-            ChangeVersion()
+            RecordVersion(105)
         End Using
 L0:
         If Not objConn Is Nothing Then
@@ -151,7 +154,7 @@ L0:
             objCmd.ExecuteNonQuery()
             objCmd.CommandText = "ALTER TABLE History ADD COLUMN Lock Bit;"
             objCmd.ExecuteNonQuery()
-            ChangeVersion()
+            RecordVersion(106)
         End Using
 L0:
         If Not objConn Is Nothing Then
@@ -171,7 +174,7 @@ L0:
             objCmd.ExecuteNonQuery()
             objCmd.CommandText = "ALTER TABLE Customer ADD COLUMN Permission Bit;"
             objCmd.ExecuteNonQuery()
-            ChangeVersion()
+            RecordVersion(107)
         End Using
         If Not objConn Is Nothing Then
             objConn.Dispose()
@@ -186,7 +189,7 @@ L0:
             objCmd.Connection = objConn
             objCmd.CommandText = "ALTER TABLE Customer ADD COLUMN Stop Bit;"
             objCmd.ExecuteNonQuery()
-            ChangeVersion()
+            RecordVersion(108)
         End Using
         If Not objConn Is Nothing Then
             objConn.Dispose()
@@ -201,8 +204,12 @@ L0:
             objCmd.Connection = objConn
             objCmd.CommandText = "ALTER TABLE Stock ADD COLUMN Trade Currency;"
             objCmd.ExecuteNonQuery()
-            ChangeVersion()
+            RecordVersion(109)
         End Using
+        If Not objConn Is Nothing Then
+            objConn.Dispose()
+            objConn = Nothing
+        End If
     End Sub
     Private Sub Add110Fields()
         Dim objConn As New OleDb.OleDbConnection(gs_Connection)
@@ -218,7 +225,7 @@ L0:
             objCmd.ExecuteNonQuery()
             objCmd.CommandText = "ALTER TABLE Invoice ADD COLUMN Custom4 text(50);"
             objCmd.ExecuteNonQuery()
-            ChangeVersion()
+            RecordVersion(110)
         End Using
         If Not objConn Is Nothing Then
             objConn.Dispose()
@@ -236,7 +243,7 @@ L0:
 
             objCmd.CommandText = "ALTER TABLE Invoice ADD COLUMN Template text(50);"
             objCmd.ExecuteNonQuery()
-            ChangeVersion()
+            RecordVersion(111)
         End Using
         If Not objConn Is Nothing Then
             objConn.Dispose()
@@ -253,7 +260,7 @@ L0:
             objCmd.ExecuteNonQuery()
             objCmd.CommandText = "ALTER TABLE History ADD COLUMN Voucher bit;"
             objCmd.ExecuteNonQuery()
-            ChangeVersion()
+            RecordVersion(112)
         End Using
         If Not objConn Is Nothing Then
             objConn.Dispose()
@@ -267,6 +274,7 @@ L0:
     ''' </summary>
     Private Sub Add113Fields()
         Dim objConn As New OleDb.OleDbConnection(gs_Connection)
+        Try
         objConn.Open()
         Using objCmd As New OleDb.OleDbCommand
             objCmd.Connection = objConn
@@ -276,12 +284,14 @@ L0:
             objCmd.ExecuteNonQuery()
             objCmd.CommandText = "ALTER TABLE History ADD COLUMN SuID Integer;"
             objCmd.ExecuteNonQuery()
-            ChangeVersion()
+            RecordVersion(113)
         End Using
+        Finally
         If Not objConn Is Nothing Then
             objConn.Dispose()
             objConn = Nothing
         End If
+        End Try
 
     End Sub
 
@@ -290,11 +300,14 @@ L0:
     ''' build expects.
     ''' </summary>
     Private Sub ChangeVersion()
+        RecordVersion(gi_DatabaseVersion)
+    End Sub
+
+    Private Sub RecordVersion(ByVal DBVersion As Long)
         Dim s_SQL As String = "SELECT * FROM [Version]"
-        SetField(s_SQL, "DBVersion", CStr(gi_DatabaseVersion), False, False)
-        ' Keeps the first ten characters of the culture-formatted current time. With a dd/MM/yyyy
-        ' format, that is the date without the time.
-        SetField(s_SQL, "DBDate", Left(CStr(Now), 10), False, False)
+        SetField(s_SQL, "DBVersion", CStr(DBVersion), False, False)
+        ' Keeps the first ten characters of the culture-formatted current date, without the time.
+        SetField(s_SQL, "DBDate", Left(Now.ToShortDateString(), 10), False, False)
     End Sub
 
 
