@@ -20,7 +20,7 @@ Module Utility
         Dim cmdInsert As New OleDbCommand()
 
         cmdInsert.CommandText = "INSERT INTO Notes ([Title], [Created], [Priority], [State], [User]) " &
-               "VALUES('New Note', #" & Now() & "#, 'Medium', 'Visible', ?)"
+               "VALUES('New Note', #" & Now().ToString("MM/dd/yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "#, 'Medium', 'Visible', ?)"
         ' OleDb binds parameters by position, so this value fills the single ? in the command
         ' text.
         cmdInsert.Parameters.AddWithValue("@User", UserRef.UserID)
@@ -37,7 +37,7 @@ Module Utility
         m_DA2.Fill(dt2)
 
         'Adding the new record
-        On Error Resume Next
+        Try
         Dim dr2 As DataRow = dt2.NewRow
         dr2("Title") = "New Note"
         dr2("Created") = Now()
@@ -56,6 +56,9 @@ Module Utility
         'Assign a RowUpdated event handler for the data adapter
         AddHandler m_DA2.RowUpdated, AddressOf HandleRowUpdated
         m_DA2.Update(dt2)
+        Finally
+            RemoveHandler m_DA2.RowUpdated, AddressOf HandleRowUpdated
+        End Try
         cmdGetIdentity.Dispose()
         cmdGetIdentity = Nothing
         Manager.DgvNotes.Refresh()
@@ -143,7 +146,7 @@ Module Utility
     Public Sub AddRemRecord(ForwardName As String)
         Try
             Dim CmdInsert As New OleDbCommand()
-            Dim conn2 As New OleDbConnection(gs_ConnectionR)
+            Using conn2 As New OleDbConnection(gs_ConnectionR)
             Dim da2 As New OleDbDataAdapter("Select * from Reminder", conn2)
             conn2.Open()
 
@@ -199,6 +202,7 @@ Module Utility
             CmdInsert.ExecuteNonQuery()
             Manager.FillReminders()
             AutohideMsg("Splat!.", 40)
+            End Using
         Catch ex As Exception
             MessageBox.Show(String.Format("Error: {0}", ex.Message))
         End Try
@@ -415,8 +419,11 @@ Module Utility
         Cmd.Connection = gc_RN
         ' gc_RN must be closed on entry, because Open throws on a connection that is already open.
         gc_RN.Open()
-        Cmd.ExecuteNonQuery()
-        gc_RN.Close()
+        Try
+            Cmd.ExecuteNonQuery()
+        Finally
+            gc_RN.Close()
+        End Try
         Manager.FillReminders()
     End Sub
 

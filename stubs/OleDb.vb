@@ -749,10 +749,10 @@ Namespace Global.System.Data.OleDb
             Return sql
         End Function
 
-        ''' <summary>A Jet date literal: year first (yyyy/MM/dd, yyyy-MM-dd) or in the current culture.</summary>
+        ''' <summary>A Jet date literal: year first (yyyy/MM/dd, yyyy-MM-dd) or month first (MM/dd/yyyy), whatever the culture.</summary>
         Private Shared Function JetDate(text As String) As Date
             If Regex.IsMatch(text.Trim(), "^\d{4}[-/]") Then Return Date.Parse(text.Trim().Replace("/"c, "-"c), CultureInfo.InvariantCulture)
-            Return Date.Parse(text, CultureInfo.CurrentCulture)
+            Return Date.Parse(text, CultureInfo.InvariantCulture)
         End Function
     End Class
 
