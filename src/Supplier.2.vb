@@ -76,6 +76,7 @@ Partial Public Class Supplier
             CmbLastName.Text = ""
             TbAutoRef.Text = ""
             TbCentreRef.Text = ""
+            TbEmail.Text = ""
             TbAddress1.Text = ""
             TbAddress2.Text = ""
             TbAddress3.Text = ""
@@ -96,7 +97,7 @@ Partial Public Class Supplier
                 gl_SUId = dt.Rows(0).Item("SUId") & ""
                 CmbTitle.Text = dt.Rows(0).Item("Title") & ""
                 CmbFirstName.Text = dt.Rows(0).Item("FirstName") & ""
-                CmbLastName.Text = GetQuote(dt.Rows(0).Item("LastName")) & ""
+                CmbLastName.Text = GetQuote(dt.Rows(0).Item("LastName") & "") & ""
                 TbAutoRef.Text = "ARef" & dt.Rows(0).Item("SUId")
                 TbCentreRef.Text = .Rows(0).Item("OurRef") & ""
                 TbEmail.Text = .Rows(0).Item("Email") & ""
@@ -123,6 +124,7 @@ Partial Public Class Supplier
                     DtpLastContact.CustomFormat = " "
                     DtpLastContact.Format = DateTimePickerFormat.Custom
                 Else
+                    DtpLastContact.CustomFormat = "dd/MM/yyyy"
                     DtpLastContact.Value = .Rows(0).Item("DateLastContact")
                 End If
 
@@ -177,7 +179,7 @@ Partial Public Class Supplier
         ' key itself is absent.
         row("CreatedBy") = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Alvobex\ServiceAdmin", "UserID", "")
         ' The value is cut to its date text and converted back, which drops the time of day.
-        If IsDate(DtpLastContact.Value) Then row("DateLastContact") = Convert.ToDateTime(Strings.Left(DtpLastContact.Value, 10))
+        If DtpLastContact.CustomFormat <> " " Then row("DateLastContact") = Convert.ToDateTime(Strings.Left(DtpLastContact.Value, 10))
 
         Stage = "Update database"
         ' add the newly created row to Access
@@ -258,7 +260,7 @@ Partial Public Class Supplier
                 .Rows(0).Item("Email") = TbEmail.Text & ""
                 .Rows(0).Item("Website") = TbWebsite.Text & ""
                 .Rows(0).Item("SNotes") = TbNotes.Text & ""
-                If IsDate(DtpLastContact.Value) Then .Rows(0).Item("DateLastContact") = Convert.ToDateTime(Strings.Left(DtpLastContact.Value, 10))
+                If DtpLastContact.CustomFormat <> " " Then .Rows(0).Item("DateLastContact") = Convert.ToDateTime(Strings.Left(DtpLastContact.Value, 10))
             End With
         End If
 
@@ -296,9 +298,8 @@ Partial Public Class Supplier
                     ' bytes (1.5) gives "2 kb" and 2560 bytes (2.5) gives "2 kb".
                     filesize = Math.Round(fil.Length / 1024).ToString + " kb"
                     dr = mTbl.NewRow()
-                    ' Filedate is held as text, the first 10 characters of the general date
-                    ' format, so the sort below orders by text, not by date.
-                    dr.Item("Filedate") = Strings.Left(fil.LastWriteTime.ToString("g"), 10)
+                    ' Filedate holds the date of the last write, so the sort below is chronological.
+                    dr.Item("Filedate") = fil.LastWriteTime.Date
                     dr.Item("Filename") = fil.Name
                     dr.Item("Filesize") = filesize
                     mTbl.Rows.Add(dr)
@@ -339,7 +340,7 @@ Partial Public Class Supplier
 
         On Error Resume Next
 
-        mCol1.DataType = Type.GetType("System.String")
+        mCol1.DataType = Type.GetType("System.DateTime")
         mCol1.ColumnName = "Filedate"
         mCol1.Caption = "File date"
         mCol1.ReadOnly = True
@@ -360,6 +361,7 @@ Partial Public Class Supplier
         DGVDocs.DataSource = mTbl
 
         DGVDocs.Columns("Filedate").Width = 90
+        DGVDocs.Columns("Filedate").DefaultCellStyle.Format = "d"
         DGVDocs.Columns("Filename").Width = 320
         DGVDocs.Columns("Filesize").Width = 60
     End Sub

@@ -322,6 +322,7 @@ Partial Public Class Supplier
 
         ' Items read "Address1, Postcode (SUId)": the id is taken from between the first "(" and
         ' the closing ")".
+        If LbDuplicate.SelectedItem Is Nothing Then Exit Sub
         lc_SelectedSupplier = LbDuplicate.SelectedItem
         lc_SelectedSupplier = Strings.Left(lc_SelectedSupplier, Len(lc_SelectedSupplier) - 1)
         lnPosition = lc_SelectedSupplier.IndexOf("(")
