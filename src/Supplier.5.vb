@@ -136,6 +136,7 @@ Partial Public Class Supplier
 
         ' The list always starts at 125, whatever tm has reached above.
         Y = 125                                '125 is the position on the page that the Listview will start being printed from
+        Font.Dispose()
         Font = New Font("Courier New", 12, FontStyle.Bold)
 
         For Each Header In ListView1.Columns
@@ -153,6 +154,7 @@ Partial Public Class Supplier
         Next
 
         '********************next set ot the price per packet section in font 10********************
+        Font.Dispose()
         Font = New Font("Courier New", 12, FontStyle.Regular)
         Dim pgset1 As PageSettings = Pd.DefaultPageSettings
         pgset1 = Nothing
@@ -164,7 +166,7 @@ Partial Public Class Supplier
             ' The loop stops when this row plus one more row would pass the page height, and flags
             ' another page.
             If Y + RowHeight + RowHeight > e.PageBounds.Height Then
-                CurrRow = Row - 1
+                CurrRow = Row
                 e.HasMorePages = True
                 Exit For
             End If
@@ -189,8 +191,10 @@ Partial Public Class Supplier
 
         LastRow = DGVHistory.RowCount - 1
         X = 10
+        Font.Dispose()
         Font = New Font("Courier New", 12, FontStyle.Bold)
         e.Graphics.DrawString("Title", Font, Brushes.Black, X, Y)
+        Font.Dispose()
         Font = New Font("Courier New", 10, FontStyle.Regular)
         Y += 20
         X = 500
@@ -204,12 +208,14 @@ Partial Public Class Supplier
 
         ' *************************Description***************************************************
         Y += 20
+        Font.Dispose()
         Font = New Font("Courier New", 12, FontStyle.Bold)
         e.Graphics.DrawString("Description", Font, Brushes.Black, X, Y)
+        Font.Dispose()
         Font = New Font("Courier New", 10, FontStyle.Regular)
 
         Y += 30
-        Str = DGVHistory.Item("Description", DGVHistory.CurrentRow.Index).Value
+        Str = DGVHistory.Item("Description", DGVHistory.CurrentRow.Index).Value & ""
         e.Graphics.DrawString(Str, Font, Brushes.Black, 1, Y)
         NoOfLines = GetCharCount(Str, vbLf)
         ' Each line feed adds 18 units, so a description with 3 line feeds moves Y down 84.
@@ -221,12 +227,14 @@ Partial Public Class Supplier
         '*************************history**********************************************************
         X = 10
         Y += 20
+        Font.Dispose()
         Font = New Font("Courier New", 12, FontStyle.Bold)
         e.Graphics.DrawString("History List (Last 3)", Font, Brushes.Black, X, Y)
 
         ' The loop below starts at row 1, so at most rows 1 to 3 are printed and row 0 is never
         ' shown.
         If LastRow > 3 Then LastRow = 3      'fix for maximum of 3 lines printed
+        Font.Dispose()
         Font = New Font("Courier New", 10, FontStyle.Regular)
 
         ' With a single history row LastRow is 0 and only this text prints; with no rows LastRow
@@ -251,7 +259,7 @@ Partial Public Class Supplier
                 Y += 20 + NoOfLines * 20
 
                 ' Another page is flagged once fewer than 200 units are left below Y.
-                If Y + 200 > e.PageBounds.Height Then e.HasMorePages = True
+                If Y + 200 > e.PageBounds.Height Then Exit For
 
             Next
         End If
@@ -263,10 +271,12 @@ Partial Public Class Supplier
 
             '****************************************NOTES ***************************
             Y += 20
+            Font.Dispose()
             Font = New Font("Courier New", 12, FontStyle.Bold)
             e.Graphics.DrawString("Notes", Font, Brushes.Black, X, Y)
 
             Y += 18
+            Font.Dispose()
             Font = New Font("Courier New", 12, FontStyle.Regular)
             If Len(TbNotes.Text) > 0 Then
                 e.Graphics.DrawString(TbNotes.Text, Font, Brushes.Black, 1, Y)
@@ -277,8 +287,10 @@ Partial Public Class Supplier
 
             '****************************************WORKSHOP details***************************
 
+            Font.Dispose()
             Font = New Font("Courier New", 12, FontStyle.Bold)
             e.Graphics.DrawString("Further actions", Font, Brushes.Black, X, Y)
+            Font.Dispose()
             Font = New Font("Courier New", 12, FontStyle.Regular)
             ' The workshop and leads line is only printed for two gs_User values.
             If gs_User = "Alex" Or gs_User = "Sam" Then
@@ -294,8 +306,10 @@ Partial Public Class Supplier
 
             '****************************work carried out*************************
             Y += 20
+            Font.Dispose()
             Font = New Font("Courier New", 12, FontStyle.Bold)
             e.Graphics.DrawString("Work carried out", Font, Brushes.Black, X, Y)
+            Font.Dispose()
             Font = New Font("Courier New", 12, FontStyle.Regular)
 
             Y += 20
@@ -308,8 +322,11 @@ Partial Public Class Supplier
 
         '**************************print another twice below at tm************************************
         Y += 40  'vertical spacing for the copies
+        Font.Dispose()
         Font = New Font("Courier New", 9, FontStyle.Bold)
         e.Graphics.DrawString("Printed by ServiceAdmin software (vendor-site.example)", Font, Brushes.Blue, X, Y)
+        Font.Dispose()
+        hFont.Dispose()
     End Sub
 
 #End Region
