@@ -88,6 +88,7 @@ Public Class Diary
 
         Application.DoEvents()
         blnUpdatingGrid = True
+        Try
 
         Dim dtResults As New DataTable
         ' The ORDER BY keeps rows with the same date and person next to each other, which the
@@ -114,8 +115,7 @@ Public Class Diary
             oleCon.Close()
         End Using
 
-        ' An empty table skips all writes, so Rows(0) is never read and lblStatus keeps its
-        ' previous caption.
+        ' An empty table skips all writes, so Rows(0) is never read.
         If dtResults.Rows.Count > 0 Then
             ' A DateAppt that does not convert to Date throws here.
             FlexDate = Trim(dtResults.Rows(0)("DateAppt").ToString)
@@ -153,6 +153,9 @@ Public Class Diary
                           FlexItem, dgvReport)
             End With
             lblStatus.Text = " Results complete - " & dtResults.Rows.Count & " records found."
+        Else
+            dgvReport.Rows.Clear()
+            lblStatus.Text = " Results complete - 0 records found."
         End If
         Me.Refresh()
 
@@ -160,7 +163,9 @@ Public Class Diary
         dtResults = Nothing
         NumberGrid(dgvReport)
 
+        Finally
         blnUpdatingGrid = False
+        End Try
 
         Application.DoEvents()
 
