@@ -79,6 +79,13 @@ Public Class CustomerTests
         Dim C As Customer = Added("Mr", "Ann", "Addtest")
         Dim Id As Integer = gl_CUId
         Assert.Equal("Addtest", Run("SA.mdb", "SELECT [LastName] FROM Customer WHERE [Cuid] = ?", Id))
+        Dim F = Forms.CustomerFind
+        F.Show()
+        F.RBFilter0.Checked = True : F.RBSearch1.Checked = True
+        F.TbEntry.Text = "Addtest" : Raise(F.TbEntry, "OnKeyUp", New KeyEventArgs(Keys.T))
+        Answering(Sub() F.BtnContinue.PerformClick())
+        Assert.Equal("Current Customer: Addtest, Ann", F.lblCurrentRecord.Text)
+        F.Close()
         C.Dispose()
         C = Open("0")
         Assert.Equal("ARef" & Id, C.TbAutoRef.Text)
@@ -111,6 +118,14 @@ Public Class CustomerTests
         Assert.Equal({"1 Mill Lane", "123", "gen@example.com", "Side door"}, {C.TbAddress1.Text, C.TbPhone.Text, C.TbEmail.Text, C.TbNotes.Text})
         Assert.True(C.CbPermission.Checked)
         Assert.Equal(Today, C.DtpLastContact.Value.Date)
+        ' A blank last-contact date stays blank when another field is saved.
+        Run("SA.mdb", "UPDATE Customer SET [DateLastContact] = NULL WHERE [Cuid] = ?", Id)
+        C.Dispose()
+        C = Open("0")
+        C.TbAddress1.Text = "2 Mill Lane" : Raise(C.TbAddress1, "OnKeyUp", New KeyEventArgs(Keys.E))
+        Answering(Sub() Raise(C.TPGeneral, "OnLeave"), DialogResult.Yes)
+        Assert.Equal("2 Mill Lane", Run("SA.mdb", "SELECT [Address1] FROM Customer WHERE [Cuid] = ?", Id))
+        Assert.Equal(DBNull.Value, Run("SA.mdb", "SELECT [DateLastContact] FROM Customer WHERE [Cuid] = ?", Id))
     End Sub
 
     <Fact>

@@ -191,6 +191,10 @@ Public Class InvoiceTests
         gs_StPath = DataDir : gs_StName = "Statement.txt"
         Answering(Sub() Fire(S, "BtnPrintInv_Click"), DialogResult.Yes)
         Assert.Equal("Sam Ageing, LS1 1AA: £8.00 £4.00 £2.00 £1.00 £15.00", LastWordDocument())
+        ' A range picked at midday still takes in the invoice of its first day.
+        S.DtpStartDate.Value = Today.AddDays(-40).AddHours(12) : S.DtpEndDate.Value = Today
+        Raise(S.RbList2, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))
+        Assert.Equal(2, S.DgvStatement.Rows.Cast(Of DataGridViewRow).Count(Function(R) Not R.IsNewRow))
         S.Close()
         Forms.Customer.Close()
     End Sub

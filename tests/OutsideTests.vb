@@ -69,6 +69,9 @@ Public Class OutsideTests
         Dim Seen = Answering(Sub() F.cmdContinue.PerformClick(), DialogResult.No)
         Assert.Contains(Seen, Function(s) s.EndsWith("MergeFile.xls already exists - overwrite?"))
         Assert.Equal("kept", File.ReadAllText(MergeFile))
+        ' Replacing it with an empty range leaves it too.
+        Assert.Contains("Query returned no results!", Answering(Sub() F.cmdContinue.PerformClick(), DialogResult.Yes))
+        Assert.Equal("kept", File.ReadAllText(MergeFile))
 
         F.chkHeaderRow.Checked = False
         F.cmdClose.PerformClick()
