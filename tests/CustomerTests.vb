@@ -4,7 +4,7 @@ Imports Microsoft.Win32
 Imports Mono.Data.Sqlite
 
 ''' <summary>
-''' The Customer form (jobs 1-8 of its issue) with History and the rules its jobs rest on. Each
+''' The Customer form's jobs with History, and the rules its jobs rest on. Each
 ''' test opens its own customer and puts the settings and the program's globals back as they were.
 ''' </summary>
 Public Class CustomerTests

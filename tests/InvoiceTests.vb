@@ -4,7 +4,7 @@ Imports Microsoft.Win32
 Imports Mono.Data.Sqlite
 
 ''' <summary>
-''' Issue 6's jobs through the forms' own handlers: invoices and quotes, Word, finding an invoice,
+''' The invoice jobs through the forms' own handlers: invoices and quotes, Word, finding an invoice,
 ''' the statement, parts and the reports; then the rules they rest on.
 ''' </summary>
 Public Class InvoiceTests

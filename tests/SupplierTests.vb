@@ -4,7 +4,7 @@ Imports Microsoft.Win32
 Imports Mono.Data.Sqlite
 
 ''' <summary>
-''' The Supplier form (issue 5): its jobs from Suppliers > Find or Add, through the form's own
+''' The Supplier form: its jobs from Suppliers > Find or Add, through the form's own
 ''' joined handlers, then the rules they rest on.
 ''' </summary>
 Public Class SupplierTests
