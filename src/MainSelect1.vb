@@ -11,11 +11,10 @@ Public Class MainSelect1
     Private Sub MainSelect1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.Left = MainSelect.Button1.Right
         gb_DBaseNotOpenYet = False
-        Dim localTip As ToolTip = ToolTip1
-        localTip.AutoPopDelay = 5000
-        localTip.InitialDelay = 1000
-        localTip.ReshowDelay = 500
-        localTip.IsBalloon = True
+        ToolTip1.AutoPopDelay = 5000
+        ToolTip1.InitialDelay = 1000
+        ToolTip1.ReshowDelay = 500
+        ToolTip1.IsBalloon = True
     End Sub
 
     ''' <summary>
