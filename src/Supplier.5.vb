@@ -258,7 +258,7 @@ Partial Public Class Supplier
                 NoOfLines = GetCharCount(Str, vbNewLine)
                 Y += 20 + NoOfLines * 20
 
-                ' Another page is flagged once fewer than 200 units are left below Y.
+                ' The list stops once fewer than 200 units are left below Y.
                 If Y + 200 > e.PageBounds.Height Then Exit For
 
             Next
