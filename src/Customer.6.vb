@@ -387,14 +387,14 @@ Partial Public Class Customer
                     ' way.
                     On Error Resume Next
                     ' A name clash asks before overwriting. The source file is offered for
-                    ' deletion only after its copy has been made.
+                    ' deletion only when its copy is there.
                     If File.Exists(MoveTo) Then
                         If (MsgBox(Path.GetFileName(sf) & " already exists! Overwrite?", vbYesNo, "Question") = vbYes) Then
                             File.Delete(MoveTo)
                             File.Copy(sf, MoveTo)
                             DocsGridWriteHeader()
                             DocsGridWriteData()
-                            If (MsgBox("Delete " & sf & "?", vbYesNo, "Question") = vbYes) Then
+                            If File.Exists(MoveTo) AndAlso (MsgBox("Delete " & sf & "?", vbYesNo, "Question") = vbYes) Then
                                 File.Delete(sf)
                             End If
                         Else
@@ -404,7 +404,7 @@ Partial Public Class Customer
                         File.Copy(sf, MoveTo)
                         DocsGridWriteHeader()
                         DocsGridWriteData()
-                        If (MsgBox("Delete " & sf & "?", vbYesNo, "Question") = vbYes) Then
+                        If File.Exists(MoveTo) AndAlso (MsgBox("Delete " & sf & "?", vbYesNo, "Question") = vbYes) Then
                             File.Delete(sf)
                         End If
                     End If

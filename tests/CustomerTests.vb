@@ -57,9 +57,9 @@ Public Class CustomerTests
 
     ''' <summary>
     ''' Runs Action, choosing Names in the file dialog it opens (typed into its file name box, then
-    ''' Open), and answers No to the message boxes it shows.
+    ''' Open), and gives Answer (No unless told) to the message boxes it shows.
     ''' </summary>
-    Private Sub Choosing(Action As Action, Names As String)
+    Private Sub Choosing(Action As Action, Names As String, Optional Answer As DialogResult = DialogResult.No)
         Dim T As New Timer With {.Interval = 100}
         AddHandler T.Tick, Sub()
                                Dim Dialog As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(F) F.Text = "Open" And F.GetType().Namespace <> "ServiceAdmin")
@@ -70,7 +70,7 @@ Public Class CustomerTests
                                Dialog.Controls.OfType(Of Button).First(Function(B) B.Text = "Open").PerformClick()
                            End Sub
         T.Start()
-        Answering(Action, DialogResult.No)
+        Answering(Action, Answer)
         T.Dispose()
     End Sub
 
@@ -156,6 +156,8 @@ Public Class CustomerTests
     Public Sub A_visit_is_added_opened_from_the_grid_written_to_the_calendar_both_listed_and_printed()
         Dim C As Customer = Added("Mr", "His", "Historytest")
         C.TabControl1.SelectedTab = C.TPHistory
+        ' With no visit there is no sheet to print, and nothing is asked.
+        Assert.Empty(Answering(Sub() C.BtnPrint.PerformClick(), DialogResult.Yes))
         Assert.False(C.DGVHistory.Columns("CUId").Visible)
         C.BtnHistoryNew.PerformClick()
         Forms.History.MtbTime.Text = "09:30" : Forms.History.TbTitle.Text = "First visit"
@@ -244,6 +246,11 @@ Public Class CustomerTests
         Answering(Sub() C.BtnDocDelete.PerformClick(), DialogResult.Yes)
         Assert.Equal("Files found:  1", C.LblFilesFound.Text)
         Assert.False(File.Exists(C.TbDocsPath.Text & "/a.txt"))
+        ' A folder gone missing takes no copy, and the file is not offered for deletion.
+        Directory.Delete(C.TbDocsPath.Text, True)
+        File.WriteAllText(Source & "c.txt", "c")
+        Choosing(Sub() C.BtnImportFiles.PerformClick(), """c.txt""", DialogResult.Yes)
+        Assert.True(File.Exists(Source & "c.txt"))
     End Sub
 
     <Fact>
