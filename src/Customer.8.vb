@@ -262,6 +262,7 @@ Partial Public Class Customer
     End Sub
 
     Private Sub BtnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPrint.Click
+        If DGVHistory.CurrentRow Is Nothing Then Exit Sub
         Dim ls As String = "Print this Client Sheet?"
         If MsgBox(ls, MsgBoxStyle.YesNo, "Question") = MsgBoxResult.Yes Then
             SetListView()

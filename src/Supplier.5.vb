@@ -16,6 +16,7 @@ Partial Public Class Supplier
     End Sub
 
     Private Sub BtnPrint_Click(sender As Object, e As EventArgs) Handles BtnPrint.Click
+        If DGVHistory.CurrentRow Is Nothing Then Exit Sub
         If MsgBox("Print this Service Sheet?", vbYesNo, "Question") = vbYes Then
             SetListView()
 

@@ -128,6 +128,7 @@ Public Class SupplierTests
         Dim Id = NewSupplier("Historia")
         Dim S = Opened("0", Id)
         S.TabControl1.SelectedTab = S.TPHistory
+        Assert.Empty(Answering(Sub() S.BtnPrint.PerformClick(), DialogResult.Yes))
         S.BtnHistoryNew.PerformClick()
         Dim H = Forms.History
         H.DtpVisitDate.Value = New Date(2026, 1, 5) : H.MtbTime.Text = "10:30" : H.TbTitle.Text = "Stock check" : H.TbDescription.Text = "Counted"
@@ -155,6 +156,10 @@ Public Class SupplierTests
         Dim Id = NewSupplier("Docsworth", "Docs Ltd")
         Dim S = Opened("0", Id)
         S.TabControl1.SelectedTab = S.TPDocuments
+        Dim Early = Path.Combine(DataDir, "early.txt")
+        File.WriteAllText(Early, "early")
+        Importing(Early, Sub() S.BtnImportFiles.PerformClick())
+        Assert.Equal(0, S.DGVDocs.RowCount)
         Answering(Sub() S.BtnCreateDocFolder.PerformClick(), DialogResult.Yes)
         Dim Folder = S.TbDocsPath.Text
         Assert.True(Directory.Exists(Folder))
