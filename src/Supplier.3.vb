@@ -644,8 +644,12 @@ Partial Public Class Supplier
             AutoHideMsg("Please choose Options/Locations/RootFolder first", 0)
             Exit Sub
         End If
-        ' The target folder is not created here. It must already exist, or File.Copy throws.
+        ' The target folder is not created here. Without it nothing is imported.
         Dim FullPath As String = strBaseFolder & cst_Folder & UCase(TbCompany.Text) & "-" & gl_SUId
+        If Not Directory.Exists(FullPath) Then
+            AutoHideMsg("Please create the document folder first", 0)
+            Exit Sub
+        End If
         OpenFD.Multiselect = True       'allow multi-select
         If OpenFD.ShowDialog() = Windows.Forms.DialogResult.OK Then
             RTBImport.Text = ""
