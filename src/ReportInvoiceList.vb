@@ -269,6 +269,7 @@ End Sub
 Private Sub BtnPay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPay.Click
     Dim mSQL As String
 
+    If DgvReport.CurrentRow Is Nothing Then Exit Sub
     ' Only unpaid rows can be marked. A paid row just produces a message.
     If DgvReport.CurrentRow.Cells("Invoice.Paid").Value = False Then
         If MsgBox("Mark this item paid now?", MsgBoxStyle.YesNo, "Question") = MsgBoxResult.Yes Then
@@ -317,6 +318,7 @@ Private Sub DgvReport_DoubleClick(ByVal sender As Object, ByVal e As System.Even
     'Arguments:         None
     'Returns:           Nothing
 
+    If DgvReport.CurrentRow Is Nothing Then Exit Sub
     gl_InvoiceId = DgvReport("Invoice.InvNo", DgvReport.CurrentRow.Index).Value             'Set InvNo
     gl_CUId = DgvReport("Invoice.CuID", DgvReport.CurrentRow.Index).Value             'Set customer Id
     Gb_Paid = DgvReport("Invoice.Paid", DgvReport.CurrentRow.Index).Value            'Set Paid flag

@@ -280,6 +280,12 @@ Public Class InvoiceTests
         L.DgvReport.CurrentCell = L.DgvReport.Rows.Cast(Of DataGridViewRow).First(Function(X) X.Cells("Invoice.InvNo").Value = 9402).Cells("Invoice.InvNo")
         Answering(Sub() Fire(L, "BtnPay_Click"), DialogResult.Yes)
         Assert.Equal({9401}, Listed(L.RbList2))
+        ' A range with no invoice: Pay and a double-click find no row to act on.
+        L.DtpEndDate.Value = #1/2/2090# : Raise(L.DtpEndDate, "OnTextChanged")
+        L.DtpStartDate.Value = #1/1/2090# : Raise(L.DtpStartDate, "OnTextChanged")
+        Assert.Equal(0, L.DgvReport.RowCount)
+        Assert.Empty(Answering(Sub() Fire(L, "BtnPay_Click"), DialogResult.Yes))
+        Fire(L, "DgvReport_DoubleClick")
         Forms.Invoice.Close() : Forms.Customer.Close()
         S.Close() : L.Close() : R.Close()
     End Sub
