@@ -63,8 +63,10 @@ Public Class Staff
         CmbStatus.Text = ""
         TbPassword.Text = ""
         TbPassword2.Text = ""
+        TbComment.Text = ""
         ChkCC.Checked = False
         ChkEC.Checked = False
+        ChkVC.Checked = False
         ChkCJ.Checked = False
         ChkEJ.Checked = False
         ChkVJ.Checked = False
@@ -442,8 +444,8 @@ Public Class Staff
     End Sub
     ''' <summary>
     ''' Reloads Staff into a new local table and inserts the form's values as one row. m_da and m_CB
-    ''' are replaced here, so later Update calls on m_DataTable go through this adapter. m_DataTable
-    ''' does not receive the new row.
+    ''' are replaced here, so later Update calls on m_DataTable go through this adapter, which also
+    ''' reads m_DataTable again with the new row.
     ''' </summary>
     Private Sub SaveNewUserRecord()
 
@@ -541,8 +543,12 @@ Public Class Staff
 
         dt.Rows.Add(newRow)
         m_da.Update(dt)
-        ' This index comes from the local table, which holds one more row than m_DataTable.
-        m_RowPosition = dt.Rows.Count - 1
+        ' m_DataTable is read again, so the new row has its StaffID, and the record buttons go on
+        ' from that row, the newest.
+        m_DataTable.Clear()
+        m_da.Fill(m_DataTable)
+        m_RowPosition = m_DataTable.Rows.IndexOf(m_DataTable.Select("", "StaffID DESC")(0))
+        m_StaffCount = m_RowPosition + 1
         GbRecord.Text = "Record " + CStr(m_RowPosition + 1) + " of " + CStr(dt.Rows.Count)
         GbRecord.Enabled = True
         GbAdd.Width = 92
