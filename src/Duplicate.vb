@@ -78,6 +78,10 @@ Public Class Duplicate
             rowCrnr.Delete()
             ' Update data source with updated dataTable
             m_DA2.Update(m_DataTable2)
+            ' The scanned table loses the row too, and the search steps back one row, so the next
+            ' pair is the one the deleted row's neighbours now make.
+            m_DataTable.Rows.Remove(m_DataTable.Select("CuID = " & Target)(0))
+            m_RowPosition -= 1
             Return True
         ElseIf m_DataTable2.Rows.Count = 0 Then
             AutohideMsg("Database row not found)", 0)
@@ -238,7 +242,7 @@ Public Class Duplicate
 
     Private Sub BtnDelete1_Click(sender As Object, e As EventArgs) Handles BtnDelete1.Click
         If MsgBox("Delete this record - are you sure?", vbYesNo, "Question") = vbYes Then
-            If DeleteRow(LblRecord1.Text) = True Then
+            If IsNumeric(LblRecord1.Text) AndAlso DeleteRow(LblRecord1.Text) = True Then
                 AutohideMsg("Entry deleted", 0)
             Else
                 ' do nothing
@@ -252,7 +256,7 @@ Public Class Duplicate
 
     Private Sub BtnDelete2_Click(sender As Object, e As EventArgs) Handles BtnDelete2.Click
         If MsgBox("Delete this record - are you sure?", vbYesNo, "Question") = vbYes Then
-            If DeleteRow(Lblrecord2.Text) = True Then
+            If IsNumeric(Lblrecord2.Text) AndAlso DeleteRow(Lblrecord2.Text) = True Then
                 AutohideMsg("Entry deleted", 0)
             Else
                 ' do nothing
