@@ -68,7 +68,7 @@ Public Class Main
         v_String = TbFileContent.Text
         v_StringB = New StringBuilder()
         Dim i As Integer = 1
-        Do While i < Len(v_String)
+        Do While i <= Len(v_String)
             If v_String(i - 1) = vbLf Then
                 v_StringB.Append(vbCrLf)
                 i += 1
@@ -276,9 +276,9 @@ Public Class Main
         On Error Resume Next
 
         Dim td As Date = Date.Today
-        Dim nt = DateAndTime.Now.ToShortTimeString
-        ' The current hour and minute come from the first two and last two characters of the short
-        ' time string.
+        Dim nt = DateAndTime.Now.ToString("HH:mm")
+        ' The current hour and minute come from the first two and last two characters of the time
+        ' written as HH:mm, whatever the culture's short time.
         Dim ch = Strings.Left(nt, 2)
         Dim cm = Strings.Right(nt, 2)
         'Showing a reminder
@@ -296,8 +296,8 @@ Public Class Main
                 Dim i As Integer
                 For i = 0 To dtR.Rows.Count - 1
                     ' The dates compare as dates; the hours and minutes compare as text, so RTime
-                    ' needs the same width as the short time. For example, RTime "0930" gives rh
-                    ' "09" and rm "30".
+                    ' needs two-digit hours and minutes, as HH:mm has. For example, RTime "0930"
+                    ' gives rh "09" and rm "30".
                     Dim rd = Strings.Left(dtR.Rows(i).Item("RDate"), 10)
                     Dim rh = Strings.Left(dtR.Rows(i).Item("RTime"), 2)
                     Dim rm = Strings.Right(dtR.Rows(i).Item("RTime"), 2)

@@ -122,7 +122,7 @@ Public Class OutsideTests
                                      End Sub)
             Forms.Main.Show()
             Assert.True(Forms.GetUpdate.Visible)
-            Assert.Equal("Build 9 of the UpDater" & vbCrLf & "- faster", Forms.GetUpdate.TbFileContent.Text)
+            Assert.Equal("Build 9 of the UpDater" & vbCrLf & "- faster" & vbCrLf, Forms.GetUpdate.TbFileContent.Text)
             Forms.GetUpdate.BtnStartDownload.PerformClick()
             Dim Until = Now.AddSeconds(20)
             Do While Forms.GetUpdate.LblStatus.Text <> "Download Complete" AndAlso Now < Until

@@ -63,6 +63,24 @@ Public Class ShellTests
     End Sub
 
     <Fact>
+    Public Sub A_Splat_due_in_a_minute_waits_under_a_12_hour_clock()
+        Dim Clock = CType(Globalization.CultureInfo.CurrentCulture.Clone(), Globalization.CultureInfo)
+        Clock.DateTimeFormat.ShortTimePattern = "h:mm tt"
+        Dim Due = Now.AddMinutes(1)
+        AddSplat("Shell in a minute", "carol", Due.Date, Format(Due, "HH:mm"))
+        Dim Saved = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = Clock
+        Forms.RemPopUp.Close()
+        Try
+            Handler(Forms.Main, "TimerRem_Tick")
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = Saved
+        End Try
+        Assert.False(Forms.RemPopUp.Visible)
+        Run("Reminder.mdb", "UPDATE Reminder SET [Done] = 1 WHERE [Subject] = ?", "Shell in a minute")
+    End Sub
+
+    <Fact>
     Public Sub A_new_Splat_due_now_pops_up_and_Dismiss_marks_it_done()
         Forms.MainSelect1.TbParameter1.Text = 5
         Forms.MainSelect1.Show()
@@ -245,8 +263,29 @@ Public Class ShellTests
     End Sub
 
     <Fact>
+    Public Sub Staff_starts_a_new_record_blank_and_goes_on_browsing_and_editing_after_saving_it()
+        Run("SA.mdb", "INSERT INTO Staff ([UserName], [LastName], [UserComment], [VC]) VALUES (?, ?, ?, 1)", "vctest", "Aaavctest", "Van keys")
+        Dim Staff = Forms.Staff
+        Staff.Show()
+        Assert.True(Staff.ChkVC.Checked)
+        Staff.BtnNew.PerformClick()
+        Assert.False(Staff.ChkVC.Checked)
+        Assert.Equal("", Staff.TbComment.Text)
+        Staff.TbLogin.Text = "newtest" : Staff.TbLastName.Text = "Newtest"
+        Staff.BtnNew.PerformClick()
+        Staff.BtnPrev.PerformClick()
+        Staff.BtnNext.PerformClick()
+        Assert.Equal("newtest", Staff.TbLogin.Text)
+        Staff.TbAddress1.Text = "2 Test Road"
+        Raise(Staff.TbAddress1, "OnKeyUp", New KeyEventArgs(Keys.D))
+        Answering(Sub() Staff.BtnClose.PerformClick(), DialogResult.Yes)
+        Assert.Equal("2 Test Road", GetField("SELECT * FROM Staff WHERE UserName = 'newtest'", "Address1"))
+        Staff.Close()
+    End Sub
+
+    <Fact>
     Public Sub Find_Duplicates_shows_two_customers_of_the_same_name_and_About_opens()
-        For Each Address In {"1 Dupe Lane", "1 Dupe Ln"}
+        For Each Address In {"1 Dupe Lane", "1 Dupe Ln", "1 Dupe Road"}
             Run("SA.mdb", "INSERT INTO Customer ([FirstName], [LastName], [Address1]) VALUES (?, ?, ?)", "Ann", "Zzzdupe", Address)
         Next
         Forms.Main.FindDuplicatesToolStripMenuItem.PerformClick()
@@ -254,6 +293,20 @@ Public Class ShellTests
         Dim D = Forms.Duplicate
         Assert.True(D.Visible)
         Assert.Equal({"Zzzdupe", "Zzzdupe"}, {D.TbLastName.Text, D.TbLastName2.Text})
+        ' Deleting the second of three namesakes pairs the first with the third.
+        Dim First = D.LblRecord1.Text, Second = D.Lblrecord2.Text
+        Answering(Sub() D.BtnDelete2.PerformClick(), DialogResult.Yes)
+        Assert.Equal(0L, Run("SA.mdb", "SELECT COUNT(*) FROM Customer WHERE [CuID] = ?", Second))
+        Assert.Equal(First, D.LblRecord1.Text)
+        Assert.Equal("Zzzdupe", D.TbLastName2.Text)
+        D.Close()
+        ' A database without customers shows no pair, and a delete there does nothing.
+        MakeDatabase(DataDir & "Empty.mdb", "SA.sql")
+        gs_Connection = "Provider=Microsoft.jet.OLEDB.4.0; Data Source=" & DataDir & "Empty.mdb"
+        D = Forms.Duplicate
+        D.Show()
+        Answering(Sub() D.BtnDelete1.PerformClick(), DialogResult.Yes)
+        Assert.Equal("", D.LblRecord1.Text)
         D.Close()
         Forms.Main.AboutToolStripMenuItem.PerformClick()
         Assert.True(Forms.About.Visible)
